@@ -1,0 +1,15 @@
+Public Class ReadThis
+    Public Sub a()
+        Dim reader As System.Xml.XmlTextReader
+        ' Opens Soils.xml relative to the current directory and shows each node's Value, one box
+        ' per node.
+        reader = New Xml.XmlTextReader("Soils.xml")
+
+        While reader.Read()
+            MsgBox(reader.Value)
+
+        End While
+
+    End Sub
+
+End Class

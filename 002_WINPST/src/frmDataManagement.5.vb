@@ -1,0 +1,596 @@
+Imports System.Data.OleDb
+Imports Syncfusion.Windows.Forms.Grid
+Imports System.IO
+
+Partial Public Class frmDataManagement
+    Inherits System.Windows.Forms.Form
+
+#Region "Menus"
+
+    ''' <summary>
+    ''' Resets the checked cached survey areas by deleting their rows from SoilLoaded and
+    ''' SoilLoadedDB, then saves and redraws the list.
+    ''' </summary>
+    Private Sub btnResetLoaded_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnResetLoaded.Click
+        Dim cmdDelete As New OleDbCommand
+        Try
+            Dim nChkCount As Integer = 0
+
+            Dim dvRow As ListViewItem
+            For Each dvRow In lvSurveyAreas.Items
+                ' Only rows that are checked and marked "Y" in the fourth column count, and the
+                ' delete loop below uses the same test.
+                If dvRow.Checked And dvRow.SubItems(3).Text.ToString = "Y" Then
+                    nChkCount += 1
+                End If
+            Next dvRow
+
+            If nChkCount < 1 Then
+                WinPstCommon.MDMsgBox("No cached Soil Survey Areas were selected." & vbCrLf & vbCrLf & _
+                         "Use the checkbox to select cached Soil Survey Areas to reset.", _
+                         "Reset Cached Soil Survey Areas", MDMsgBoxStyleEnum.Msg, "", "", False)
+                Exit Sub
+            End If
+            ' VB And does not short-circuit, so the prompt is always shown. If txtDBNbrLoaded is
+            ' empty, nothing is deleted even after Yes.
+            If WinPstCommon.MDMsgBox("Continue to reset the " & CStr(nChkCount) & " selected Soil Survey Areas?", _
+                         "Reset Cached Soil Survey Areas", MDMsgBoxStyleEnum.MsgYesNo, "", "", False) = Windows.Forms.DialogResult.Yes _
+                                         And txtDBNbrLoaded.Text <> "" Then
+
+                ' An already open connection is reused. It is closed again after the loop, but
+                ' only on the path that reaches it.
+                If Me.OleDbConnection1.State = ConnectionState.Closed Then Me.OleDbConnection1.Open()
+
+                cmdDelete.Connection = OleDbConnection1
+                For Each dvRow In lvSurveyAreas.Items
+                    If dvRow.Checked And dvRow.SubItems(3).Text.ToString = "Y" Then
+                        Dim sSSAID As String = dvRow.SubItems(6).Text.ToString.Trim
+                        ' The seventh column holds the state code followed by the survey area id,
+                        ' e.g. "IA015" gives state "IA" and SSAID "015". A value shorter than two
+                        ' characters throws here, which ends the whole reset in the Catch below.
+                        Dim sSAID As String = sSSAID.Substring(2)
+                        Dim sState As String = sSSAID.Substring(0, 2)
+                        ' The same command is reused for every row, so parameters are cleared each
+                        ' time. OLE DB binds the ? placeholders by position, so @STATE must be
+                        ' added before @SSAID to match the WHERE clause.
+                        cmdDelete.Parameters.Clear()
+                        cmdDelete.Parameters.AddWithValue("@STATE", sState.ToString)
+                        cmdDelete.Parameters.AddWithValue("@SSAID", sSAID.ToString)
+                        cmdDelete.CommandText = "DELETE FROM SoilLoaded WHERE STATE = ? And SSAID = ?"
+                        ' nChkCount now holds the number of rows deleted, not the selection count.
+                        nChkCount = cmdDelete.ExecuteNonQuery()
+
+                        putLogFunctions.WriteToLogFile("D> frmDataManagement btnResetLoaded_Click DELETE SoilLoaded CommandText=" & cmdDelete.CommandText.ToString, 2)
+                        putLogFunctions.WriteToLogFile("D> frmDataManagement btnResetLoaded_Click DELETE SoilLoaded nDelCount=" & nChkCount.ToString, 2)
+
+                        ' The same STATE and SSAID parameters are used again, so both tables lose
+                        ' the area's rows.
+                        cmdDelete.CommandText = "DELETE FROM SoilLoadedDB WHERE STATE = ? And SSAID = ?"
+                        nChkCount = cmdDelete.ExecuteNonQuery()
+
+                        putLogFunctions.WriteToLogFile("D> frmDataManagement btnResetLoaded_Click DELETE SoilLoaded CommandText=" & cmdDelete.CommandText.ToString, 2)
+                        putLogFunctions.WriteToLogFile("D> frmDataManagement btnResetLoaded_Click DELETE SoilLoadedDB nDelCount=" & nChkCount.ToString, 2)
+
+                        ' Unchecking each reset row means the list rebuilt below holds only rows
+                        ' still checked, that is, those not marked "Y".
+                        dvRow.Checked = False
+
+                    End If
+                Next dvRow
+
+                If Me.OleDbConnection1.State = ConnectionState.Open Then Me.OleDbConnection1.Close()
+
+                sLoadsgblstssaid = String.Empty
+                ' Builds a "|"-prefixed list from the second column, e.g. checked rows "A" and "B"
+                ' give "|A|B". It stays empty when no rows remain checked.
+                For Each dvRow In lvSurveyAreas.Items
+                    If dvRow.Checked Then
+                        sLoadsgblstssaid &= "|" & dvRow.SubItems(1).Text.ToString.Trim
+                    End If
+                Next dvRow
+
+                SaveSurveyAreas()
+
+                showSoilsInListView()
+                Me.btnCancel.Enabled = False
+            End If
+
+            Exit Sub
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnResetLoaded_Click")
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub cboDBMain_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDBMain.SelectedIndexChanged
+        Dim diaResult As DialogResult
+        Dim drDatarow As DataRow
+        Try
+            ' Selection changes are ignored until bDDMDBLoaded is set and the table exists.
+            If bDDMDBLoaded Then
+                If Not (ddMDBDataTable Is Nothing) Then
+                    Dim nIndex As Integer = cboDBMain.SelectedIndex
+                    If nIndex > ddMDBDataTable.Rows.Count Then
+                        diaResult = WinPstCommon.MDMsgBox("Use the Browse button to locate a Main database", "Main Database Location", MDMsgBoxStyleEnum.Msg, "", "", False)
+                    ElseIf nIndex >= 0 Then
+
+                        drDatarow = ddMDBDataTable.Rows(nIndex)
+                        Dim dspst As String = WinPstCommon.SafeBSlashPathEndString(Trim(CStr(drDatarow("Path")))) _
+                                                                         & Trim(CStr(drDatarow("File")))
+
+                        ' An entry whose combined path starts with "(" is not tested as a file.
+                        ' The user is sent to Browse instead.
+                        If dspst.StartsWith("(") Then
+                            diaResult = WinPstCommon.MDMsgBox("Use the Browse button to locate a Main database", "Main Database Location", MDMsgBoxStyleEnum.Msg, "", "", False)
+                        Else
+                            Dim sValidMain As String
+                            Dim sS() As String
+                            sValidMain = TestDBMain4Valid(dspst, False)
+                            ' Any result other than "OK" is shown as the message text, followed by
+                            ' the folder and file name.
+                            If sValidMain <> "OK" Then
+                                If Not sValidMain.StartsWith("Not") Then
+                                    ReDim sS(4)
+                                    sS(0) = sValidMain
+                                    sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
+                                    sS(2) = Path.GetDirectoryName(dspst)
+                                    sS(3) = vbCrLf & "File: " & vbCrLf
+                                    sS(4) = Path.GetFileName(dspst)
+                                    diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "WinPst Main Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
+                                Else
+                                    ReDim sS(4)
+                                    sS(0) = sValidMain
+                                    sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
+                                    sS(2) = Path.GetDirectoryName(dspst)
+                                    sS(3) = vbCrLf & "File: " & vbCrLf
+                                    sS(4) = Path.GetFileName(dspst)
+                                    diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "WinPst Main Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
+                                End If
+
+                                ' On failure the combo reverts to the current main database path,
+                                ' so the earlier choice stays in effect.
+                                cboDBMain.Text = sLoadMainDBPath
+                            Else
+                                ' Data is reloaded only when the path actually changes.
+                                ' Reselecting the same entry does no reload.
+                                If Not (sLoadMainDBPath = dspst) Then
+                                    sLoadMainDBPath = dspst
+                                    loadMainInfo(sLoadMainDBPath.ToString, False)
+                                    btnChangeMainMDB.Enabled = True
+                                End If
+                                cboDBMain.Text = sLoadMainDBPath
+                            End If
+                        End If
+                    End If
+
+                End If  'Dataset is set
+            End If
+
+            ' This runs even when the guard above skipped the selection, so the default checkbox
+            ' always matches the shown text.
+            If cboDBMain.Text = sDatabaseMain Then
+                cbxDBMainDatabaseDefault.Checked = True
+            Else
+                cbxDBMainDatabaseDefault.Checked = False
+            End If
+
+            Exit Sub
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+cboDBMain_SelectedIndexChanged")
+            Exit Sub
+        End Try
+    End Sub
+
+    Private Sub cboSSURGOCached_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSSURGOCached.SelectedIndexChanged
+        Dim diaResult As DialogResult
+        Dim drDatarow As DataRow
+        Try
+            If bDDLoaded Then
+                If Not (ddDataSet Is Nothing) Then
+                    Dim nIndex As Integer = cboSSURGOCached.SelectedIndex
+                    If nIndex > ddDataSet.Tables("DBContent").Rows.Count Then
+                        diaResult = WinPstCommon.MDMsgBox("Use the Browse button to locate a SSURGO database", "SSURGO Database Location", MDMsgBoxStyleEnum.Msg, "", "", False)
+                    Else
+
+                        drDatarow = ddDataSet.Tables("DBContent").Rows(nIndex)
+                        Dim sPath As String = WinPstCommon.SafeBSlashPathEndString(Trim(CStr(drDatarow("Path")))) _
+                                                & Trim(CStr(drDatarow("File")))
+
+                        If sPath.StartsWith("(") Then
+                            diaResult = WinPstCommon.MDMsgBox("Use the Browse button to locate a SSURGO database", "SSURGO Database Location", MDMsgBoxStyleEnum.Msg, "", "", False)
+                        Else
+                            Dim sValidSSURGOStmp As String
+                            Dim sS() As String
+                            sValidSSURGOStmp = TestDBSSURGO4Valid(sPath)
+                            If sValidSSURGOStmp <> "OK" Then
+                                ' Results starting with "Template" get their own title, and every
+                                ' other failure uses the error title.
+                                If sValidSSURGOStmp.StartsWith("Template") Then
+                                    ReDim sS(4)
+                                    sS(0) = sValidSSURGOStmp
+                                    sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
+                                    sS(2) = Path.GetDirectoryName(sPath)
+                                    sS(3) = vbCrLf & "File: " & vbCrLf
+                                    sS(4) = Path.GetFileName(sPath)
+                                    diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "SSURGO Database Template", MDMsgBoxStyleEnum.Msg, "Databases\SSURGO_Database.htm", "", False)
+                                Else
+                                    ReDim sS(4)
+                                    sS(0) = sValidSSURGOStmp
+                                    sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
+                                    sS(2) = Path.GetDirectoryName(sPath)
+                                    sS(3) = vbCrLf & "File: " & vbCrLf
+                                    sS(4) = Path.GetFileName(sPath)
+                                    diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "SSURGO Database Error", MDMsgBoxStyleEnum.Msg, "Databases\SSURGO_Database.htm", "", False)
+                                End If
+
+                                ' A failed SSURGO check leaves the previously loaded SSURGO path
+                                ' in place.
+                                cboSSURGOCached.Text = sLoadSSURGODBPath
+                            Else
+                                sLoadSSURGODBPath = sPath
+                                cboSSURGOCached.Text = sLoadSSURGODBPath
+                                ' A tab switch sets bTabchange, and the first selection change
+                                ' after it keeps sLoadsgblstssaid. Any later change clears it, so
+                                ' the list is shown with no areas carried over.
+                                If bTabchange Then
+                                    bTabchange = False
+                                Else
+                                    sLoadsgblstssaid = ""
+                                End If
+                                showSoilsInListView()
+                            End If
+                        End If
+                    End If
+
+                End If  'Dataset is set
+            End If
+
+            If cboSSURGOCached.Text = sDatabaseSSURGO Then
+                cbxDBSSURGODatabaseDefault.Checked = True
+            Else
+                cbxDBSSURGODatabaseDefault.Checked = False
+            End If
+            Exit Sub
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+cboSSURGOCached_SelectedIndexChanged")
+            Exit Sub
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Only "MAIN" is handled. Size and date are cleared when the file info is empty or malformed.
+    ''' </summary>
+    Private Sub formatFileInfo(ByVal sDBType As String, ByVal sDBName As String)
+        Dim sFile() As String
+        Dim sFileDetail As String
+        Dim dbLength As Decimal
+        Try
+            If sDBType = "MAIN" Then
+                sFileDetail = WinPstCommon.GetFileInfo(sDBName, "C", "")
+                If sFileDetail <> String.Empty Then
+                    sFile = sFileDetail.Split("~"c)
+                    ' GetFileInfo returns "~"-separated fields, and exactly four are expected.
+                    ' Field 1 is divided by 1,000,000, e.g. 2,500,000 shows "2.50 MB". Below one,
+                    ' the format drops the leading zero, e.g. 500,000 shows ".50 MB".
+                    If UBound(sFile) = 3 Then
+                        dbLength = CDec(sFile(1)) / 1000000
+                        txtMDBSize.Text = dbLength.ToString("###,###.00") & " MB"
+                        txtMDBDate.Text = sFile(2).ToString
+                    Else
+                        txtMDBSize.Text = ""
+                        txtMDBDate.Text = ""
+                    End If
+                Else
+                    txtMDBSize.Text = ""
+                    txtMDBDate.Text = ""
+                End If
+            End If
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+formatFileInfo")
+        End Try
+    End Sub
+
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+        ' This flag is read and cleared by cboSSURGOCached_SelectedIndexChanged.
+        bTabchange = True
+        ' Close stays disabled while the main database tab is showing.
+        If Me.tabMainDB.Visible Then
+            Me.btnClose.Enabled = False
+        Else
+            Me.btnClose.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Returns the number of cached SSURGO rows for the given main database.
+    ''' </summary>
+    Private Function loadCachedInfo(ByVal sMain As String) As Integer
+        Dim iSoilLoadedCount As Integer
+        Try
+            ' -99 is returned when there is no dataset or first table, so callers can tell it
+            ' apart from a count of zero.
+            iSoilLoadedCount = -99
+            dsCachedData = GetCachedSSURGOInfo(sMain)
+
+            If Not (dsCachedData Is Nothing) Then
+
+                If Not (dsCachedData.Tables(0) Is Nothing) Then
+
+                    ' CM tracks the current position in the cached table through the form's
+                    ' binding context.
+                    Me.CM = DirectCast(BindingContext.Item(dsCachedData.Tables(0)), CurrencyManager)
+
+                    iSoilLoadedCount = dsCachedData.Tables(0).Rows.Count
+                End If
+            End If
+            Return iSoilLoadedCount
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+loadCachedInfo")
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Shows the main database's file info and version dates, then loads and binds the cached
+    ''' entries.
+    ''' </summary>
+    Private Sub loadMainInfo(ByVal sMain As String, ByVal bEnableGrid As Boolean)
+        Dim iLoadedCount As Integer = 0
+        Try
+            cboDBMain.Text = sMain.ToString
+
+            formatFileInfo("MAIN", sMain)
+
+            ' Version fields are filled only when a data version string exists. Otherwise the
+            ' previous text stays.
+            If MSFPDVDataVersion <> String.Empty Then
+                txtDataVersion.Text = MSFPDVDataVersion.ToString.Trim
+                txtPestPropDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVPestPropDate)
+                txtHumanToxDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVHumanToxDate)
+                txtFishToxDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVPestPropDate)
+                txtEPARegDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVEPARegDate)
+            End If
+
+            iLoadedCount = loadCachedInfo(sMain)
+
+            ' The first load builds the columns and attaches the cell handlers. Later loads only
+            ' rebind the data source. Calling with True again would attach each handler a second
+            ' time.
+            If bEnableGrid Then
+                SetDataGridTableStyles()
+                EnableGrid(grdSelect, True)
+                AddHandler grdSelect.Model.QueryCellInfo, AddressOf grdSelect_QueryCellInfo
+                AddHandler grdSelect.Model.SaveCellInfo, AddressOf grdSelect_SaveCellInfo
+            Else
+                With grdSelect
+                    .BeginUpdate()
+                    .DataBindings.Clear()
+                    .DataSource = dsCachedData.Tables(0)
+                    .EndUpdate()
+                    .Refresh()
+                End With
+            End If
+            If grdSelect.Binder.RecordCount > 0 Then
+                ' Puts the cursor on the first data row, just below the header rows.
+                grdSelect.CurrentCell.MoveTo(grdSelect.Model.Rows.HeaderCount + 1, grdSelect.LeftColIndex)
+            End If
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+loadMainInfo")
+        End Try
+    End Sub
+
+#End Region 'Menu
+
+#Region "Tab Maintenance"
+
+    Private Sub SetDataGridTableStyles()
+        Try
+            grdSelect.BeginUpdate()
+
+            ' first make sure that when the DataSource property is set, the grid does not create any TableStyles automatically
+            If Not (grdSelect.GridBoundColumns Is Nothing) Then
+                grdSelect.GridBoundColumns.Clear()
+            End If
+
+            ' Grid column numbers are one above the GridBoundColumns index because column 0 is the
+            ' row header. Hiding columns 0 to 1 hides the row header and the SoilLoadedDBID
+            ' column, so the checkbox is grid column 2.
+            grdSelect.SetColHidden(0, 1, True)  'Hide_First_Column : check and uncheck hide of First column
+            grdSelect.AllowResizeToFit = False
+
+            Dim ssgd As GridBoundColumn
+            ' Now add the Columns
+
+            '-- Index column
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            ' MappingName is set by index, so it relies on the column just added being at that
+            ' position.
+            grdSelect.GridBoundColumns(0).MappingName = "SoilLoadedDBID"
+
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns(1).MappingName = "Selected"
+            grdSelect.GridBoundColumns(1).HeaderText = " "
+            grdSelect.GridBoundColumns(1).StyleInfo.CellType = "CheckBox"
+
+            '-- Descriptive data
+            grdSelect.GridBoundColumns(1).StyleInfo.HorizontalAlignment = Syncfusion.Windows.Forms.Grid.GridHorizontalAlignment.Center
+            grdSelect.GridBoundColumns(1).StyleInfo.CellValueType = Type.GetType("System.Int32")
+            ' The checkbox stores 1 or 0 in an Int32 cell, not a Boolean.
+            grdSelect.GridBoundColumns(1).StyleInfo.CheckBoxOptions.CheckedValue = "1"
+            grdSelect.GridBoundColumns(1).StyleInfo.CheckBoxOptions.UncheckedValue = "0"
+
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns(2).HeaderText = "Area"
+            grdSelect.GridBoundColumns(2).MappingName = "Area"
+
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns(3).HeaderText = "File name"
+            grdSelect.GridBoundColumns(3).MappingName = "SourceName"
+
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns(4).HeaderText = "Location"
+            grdSelect.GridBoundColumns(4).MappingName = "SourcePath"
+
+            ssgd = New GridBoundColumn
+            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns(5).HeaderText = "Add Date"
+            grdSelect.GridBoundColumns(5).MappingName = "AddDate"
+
+            grdSelect.DataSource = dsCachedData.Tables(0)
+
+            ' Widths follow the grid numbering: 2 is the checkbox, 3 Area, 4 File name, 5
+            ' Location, 6 Add Date. For a grid 900 pixels wide, column 4 gets 300 and column 5
+            ' gets 360.
+            grdSelect.Model.ColWidths(2) = 18
+            grdSelect.Model.ColWidths(3) = 50
+            grdSelect.Model.ColWidths(4) = CInt(1 * ((grdSelect.ClientRectangle).Width / 3))
+            grdSelect.Model.ColWidths(5) = CInt(2 * ((grdSelect.ClientRectangle).Width / 5))
+            grdSelect.Model.ColWidths(6) = 130
+
+            grdSelect.EndUpdate()
+            grdSelect.Refresh()
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+SetDataGridTableStyles")
+        End Try
+    End Sub
+
+    Private Sub EnableGrid(ByRef grid As GridDataBoundGrid, ByVal booAction As Boolean)
+        Dim iRow As Integer
+        Dim iCol As Integer
+        Try
+            grid.EnableEdit = booAction
+            grid.EnableAddNew = False
+            grid.EnableRemove = False
+            ' Rows cannot be added, removed or list-selected, and only cell editing follows
+            ' booAction.
+            grid.ListBoxSelectionMode = SelectionMode.None
+
+            If grid.Binder.RecordCount > 0 Then
+
+                If booAction Then
+                    grid.Binder.BeginEdit()
+
+                    ' Only grid column 2, the checkbox, is enabled for editing.
+                    For iCol = 2 To 2
+                        grid.Model.ColStyles(iCol).Enabled = True
+                    Next
+
+                Else
+                    grid.TableStyle.BackColor = System.Drawing.Color.LightGray
+
+                    ' Columns 3 to 6 are disabled at both the column and cell level. Nothing is
+                    ' done for an empty grid.
+                    For iCol = 3 To 6
+                        grid.Model.ColStyles(iCol).Enabled = False
+                        grid.Model.ColStyles(iCol).ReadOnly = True
+                    Next
+
+                    For iRow = 1 To grid.Model.RowCount
+                        For iCol = 3 To 6
+                            If grid.Item(iRow, iCol).Enabled Then
+                                grid.Item(iRow, iCol).Enabled = False
+                            End If
+                        Next
+                    Next
+
+                End If
+            End If 'Detect an empty grid
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+EnableGrid")
+        End Try
+    End Sub
+
+    Private Sub grdSelect_PrepareViewStyleInfo(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridPrepareViewStyleInfoEventArgs) Handles grdSelect.PrepareViewStyleInfo
+        Try
+            If e.RowIndex > grdSelect.Model.Rows.HeaderCount Then
+                ' -- Set Row color
+                If e.RowIndex Mod 2 = 0 Then
+                    e.Style.BackColor = Color_RowEven
+                Else
+                    e.Style.BackColor = Color_RowOdd
+                End If
+            End If
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_PrepareViewStyleInfo")
+        End Try
+    End Sub
+
+    Private Sub grdSelect_CurrentCellActivating(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridCurrentCellActivatingEventArgs) Handles grdSelect.CurrentCellActivating
+        Try
+            'This allows clicking on data to turn checkbox check on check off.
+            If e.RowIndex > grdSelect.Model.Rows.HeaderCount And _
+                e.ColIndex > 2 Then
+                ' Moving activation to the hidden column 0 keeps the read-only data cells to the
+                ' right of the checkbox from becoming the current cell.
+                e.ColIndex = 0
+            End If
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CurrentCellActivating")
+        End Try
+    End Sub
+
+    Private Sub grdSelect_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSelect.CurrentCellChanged
+        Dim filterString As String = ""
+        Dim gcCurrentCell As Syncfusion.Windows.Forms.Grid.GridCurrentCell
+        Try
+
+            gcCurrentCell = grdSelect.CurrentCell
+            If gcCurrentCell.RowIndex = 0 Then 'header row selected
+                If gcCurrentCell.ColIndex = grdSelect.NameToColIndex("Selected") Then
+                    ' Checking the header cell of the Selected column checks or unchecks every row
+                    ' to match its value.
+                    CheckAll(CBool(grdSelect.Item(0, grdSelect.NameToColIndex("Selected")).CellValue))
+                End If
+
+                dsCachedData.AcceptChanges()
+            ElseIf grdSelect.Model.Rows.HeaderCount = 1 And _
+                    gcCurrentCell.RowIndex = 1 Then 'filter and first row
+                SetCheckAllCheckBox()
+            Else
+                'a data row selected
+                dsCachedData.AcceptChanges()
+                SetCheckAllCheckBox()
+                grdSelect.RefreshRange(GridRangeInfo.Row(gcCurrentCell.RowIndex))
+            End If
+
+            ' filterString is empty, so this counts rows whose Selected is true. The result is 0
+            ' when the compute returns nothing usable.
+            Dim iCheckedCount As Integer = WinPstCommon.SafeIntegerValue(dsCachedData.Tables(0).Compute("Count(Selected)", filterString & " Selected=true "))
+
+            If iCheckedCount > 0 Then
+                ' The button widens from 112 to 130 so the count fits in its text.
+                btnDeleteCache.Width = 130
+                btnDeleteCache.Enabled = True
+                btnDeleteCache.Text = "&Delete Cached (" & iCheckedCount.ToString & ")"
+            Else
+                btnDeleteCache.Width = 112
+                btnDeleteCache.Enabled = False
+                btnDeleteCache.Text = "&Delete Cached"
+            End If
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CurrentCellChanged")
+        End Try
+    End Sub
+
+    Private Sub grdSelect_CheckBoxClick(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridCellClickEventArgs) Handles grdSelect.CheckBoxClick
+        Try
+            ' Moving the current cell onto the clicked checkbox makes CurrentCellChanged run,
+            ' which refreshes the check-all box and the delete count.
+            grdSelect.CurrentCell.MoveTo(e.RowIndex, e.ColIndex)
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CheckBoxClick")
+        End Try
+    End Sub
+
+#End Region 'tab maintenance
+
+End Class
