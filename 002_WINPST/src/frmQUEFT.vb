@@ -207,7 +207,7 @@ Partial Public Class frmQUE
     End Sub
 
     Private Sub grdAIs_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdAIs.MouseMove
-        Dim hInfo As Windows.Forms.DataGrid.HitTestInfo = Me.grdAIs.HitTest(e.X, e.Y)
+        Dim hInfo As Global.System.Windows.Forms.DataGrid.HitTestInfo = Me.grdAIs.HitTest(e.X, e.Y)
         Dim iRow As Long
         Dim sAppArea As String
         Dim sAppAreaTxt As String
@@ -227,7 +227,7 @@ Partial Public Class frmQUE
             ' The header tooltip lookup depends on the global switch, but the cell tooltips below
             ' are always evaluated.
             If bShowTTipsOnGridHeaders = True Then
-                If (hInfo.Type = Windows.Forms.DataGrid.HitTestType.ColumnHeader) Then
+                If (hInfo.Type = Global.System.Windows.Forms.DataGrid.HitTestType.ColumnHeader) Then
                     TableStyle = Me.grdAIs.TableStyles(0)
                     ColumnStyle = TableStyle.GridColumnStyles(hInfo.Column)
                     If Me.dsTTips.Tables.Count > 0 Then
@@ -266,7 +266,7 @@ Partial Public Class frmQUE
             iRow = hInfo.Row
             ' Only a cell hit has a valid data row; a header hit has no row, so dvAI is indexed
             ' only here.
-            If (hInfo.Type = Windows.Forms.DataGrid.HitTestType.Cell) Then
+            If (hInfo.Type = Global.System.Windows.Forms.DataGrid.HitTestType.Cell) Then
                 ' Both sides are strings, so the hit column number is compared as text with the
                 ' index GridColIndex returned.
                 If sHitColIdx = sAreaColStrPos Then ' App_AREA Column - do something.
