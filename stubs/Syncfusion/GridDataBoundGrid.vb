@@ -443,8 +443,8 @@ Namespace Syncfusion.Windows.Forms.Grid
     Public Delegate Sub GridQueryCellInfoEventHandler(ByVal sender As Object, ByVal e As GridQueryCellInfoEventArgs)
     Public Delegate Sub GridSaveCellInfoEventHandler(ByVal sender As Object, ByVal e As GridSaveCellInfoEventArgs)
 
-    ''' <summary>Asks for a cell's style: values the handler sets on Style are the ones used.</summary>
-    Public Class GridQueryCellInfoEventArgs
+    ''' <summary>A cell (RowIndex, ColIndex) and its style.</summary>
+    Public MustInherit Class GridCellStyleEventArgs
         Inherits EventArgs
 
         Friend Sub New(ByVal row As Integer, ByVal col As Integer, ByVal cellStyle As GridStyleInfo)
@@ -456,36 +456,33 @@ Namespace Syncfusion.Windows.Forms.Grid
         Public ReadOnly Property RowIndex As Integer
         Public ReadOnly Property ColIndex As Integer
         Public ReadOnly Property Style As GridStyleInfo
+    End Class
+
+    ''' <summary>Asks for a cell's style: values the handler sets on Style are the ones used.</summary>
+    Public Class GridQueryCellInfoEventArgs
+        Inherits GridCellStyleEventArgs
+
+        Friend Sub New(ByVal row As Integer, ByVal col As Integer, ByVal cellStyle As GridStyleInfo)
+            MyBase.New(row, col, cellStyle)
+        End Sub
     End Class
 
     ''' <summary>Tells of a cell's new value, in Style.CellValue.</summary>
     Public Class GridSaveCellInfoEventArgs
-        Inherits EventArgs
+        Inherits GridCellStyleEventArgs
 
         Friend Sub New(ByVal row As Integer, ByVal col As Integer, ByVal cellStyle As GridStyleInfo)
-            RowIndex = row
-            ColIndex = col
-            Style = cellStyle
+            MyBase.New(row, col, cellStyle)
         End Sub
-
-        Public ReadOnly Property RowIndex As Integer
-        Public ReadOnly Property ColIndex As Integer
-        Public ReadOnly Property Style As GridStyleInfo
     End Class
 
     ''' <summary>Asks how to draw a cell: colours the handler sets on Style are drawn.</summary>
     Public Class GridPrepareViewStyleInfoEventArgs
-        Inherits EventArgs
+        Inherits GridCellStyleEventArgs
 
         Friend Sub New(ByVal row As Integer, ByVal col As Integer, ByVal cellStyle As GridStyleInfo)
-            RowIndex = row
-            ColIndex = col
-            Style = cellStyle
+            MyBase.New(row, col, cellStyle)
         End Sub
-
-        Public ReadOnly Property RowIndex As Integer
-        Public ReadOnly Property ColIndex As Integer
-        Public ReadOnly Property Style As GridStyleInfo
     End Class
 
     ''' <summary>A cell is about to become current; the handler may name another (RowIndex, ColIndex).</summary>
