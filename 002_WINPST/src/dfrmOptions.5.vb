@@ -21,6 +21,7 @@ Partial Public Class dfrmOptions
         StateSaved = 3
         StateClosing = 4
         StateError = 5
+        StateFieldExit = 6
     End Enum
 
     'Checks or unchecks all rows based on the value passed

@@ -37,7 +37,7 @@ Partial Class dfrmScenario
     Friend WithEvents OleDbInsertCommand1 As System.Data.OleDb.OleDbCommand
     Friend WithEvents OleDbUpdateCommand1 As System.Data.OleDb.OleDbCommand
     Friend WithEvents OleDbDeleteCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents objdsSavedJob As WINPST.dsUpdateSavedJob
+    Friend WithEvents objdsSavedJob As WINPST.DsSavedJob
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -50,7 +50,7 @@ Partial Class dfrmScenario
         Me.lblCategory = New System.Windows.Forms.Label()
         Me.lblGroup = New System.Windows.Forms.Label()
         Me.editCategory = New System.Windows.Forms.TextBox()
-        Me.objdsSavedJob = New WINPST.dsUpdateSavedJob()
+        Me.objdsSavedJob = New WINPST.DsSavedJob()
         Me.editGroup = New System.Windows.Forms.TextBox()
         Me.lblJobName = New System.Windows.Forms.Label()
         Me.lblType = New System.Windows.Forms.Label()

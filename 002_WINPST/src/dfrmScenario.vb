@@ -188,11 +188,11 @@ Public Class dfrmScenario
 
 
     Public Sub UpdateDataSet()
-        Dim objdsSavedJobChanged As New dsUpdateSavedJob()
+        Dim objdsSavedJobChanged As New DsSavedJob()
         Me.BindingContext(Me.objdsSavedJob, "JobSafe").EndCurrentEdit()
 
         ' Nothing comes back when no row changed, and then the database is not touched.
-        objdsSavedJobChanged = CType(Me.objdsSavedJob.GetChanges(), WINPST.dsUpdateSavedJob)
+        objdsSavedJobChanged = CType(Me.objdsSavedJob.GetChanges(), WINPST.DsSavedJob)
 
         If objdsSavedJobChanged IsNot Nothing Then
             Try

@@ -14,34 +14,12 @@ Partial Public Class frmDataManagement
     Inherits System.Windows.Forms.Form
 
     Private Sub grdSelect_QueryCellInfo(ByVal sender As Object, ByVal e As GridQueryCellInfoEventArgs)
-        Try
-            If e.ColIndex = grdSelect.NameToColIndex("Selected") Then
-                If e.RowIndex = 0 Then  ' only the first cell of each column has a checkbox
-                    e.Style.CellType = "CheckBox"
-                    e.Style.Enabled = True
-                    e.Style.CellAppearance = GridCellAppearance.Raised
-                    e.Style.CellValue = bColHeaderCheckValue
-                    ' The cell stores "True" or "False" as text, which is what CBool in
-                    ' SaveCellInfo parses.
-                    e.Style.CheckBoxOptions = New Syncfusion.Windows.Forms.Grid.GridCheckBoxCellInfo(True.ToString(), False.ToString(), "", True)
-                End If
-            End If
-        Catch ex As Exception
-            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_QueryCellInfo")
-        End Try
-    End Sub  'grdSelect_QueryCellInfo
+        modCachedGrid.grdSelect_QueryCellInfo(grdSelect, e, bColHeaderCheckValue)
+    End Sub
 
     Private Sub grdSelect_SaveCellInfo(ByVal sender As Object, ByVal e As GridSaveCellInfoEventArgs)
-        Try
-            If e.ColIndex = grdSelect.NameToColIndex("Selected") AndAlso e.RowIndex = 0 Then
-                ' An empty value makes CBool throw. The catch then logs it and the flag keeps its
-                ' old value.
-                bColHeaderCheckValue = CBool(e.Style.CellValue)
-            End If
-        Catch ex As Exception
-            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_SaveCellInfo")
-        End Try
-    End Sub  'grdSelect_SaveCellInfo
+        modCachedGrid.grdSelect_SaveCellInfo(grdSelect, e, bColHeaderCheckValue)
+    End Sub
 
     Private Sub grdSelect_CurrentCellKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdSelect.CurrentCellKeyPress
         Try
