@@ -373,10 +373,7 @@ Partial Public Class frmQUE
         End Try
     End Sub
 
-    ''' <summary>
-    ''' This handler has no Handles clause, so it runs only if attached with AddHandler.
-    ''' </summary>
-    Private Sub grdSavedJobs_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub grdSavedJobs_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdSavedJobs.MouseMove
         Dim hti As DataGrid.HitTestInfo = grdSavedJobs.HitTest(e.X, e.Y)
         Dim aryHeaderNames(2) As String
         Dim ColValue As String

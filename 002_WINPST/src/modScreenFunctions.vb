@@ -1121,9 +1121,8 @@ Module modScreenFunctions
         Dim arr1 As New ArrayList
 
         Try
-            ' DataSource must be a DataTable itself; any other source throws and gives an empty
-            ' list. The indexes are grid row numbers in ascending order.
-            While i < CType(datagrid1.DataSource, DataTable).Rows.Count
+            ' The indexes are grid row numbers in ascending order.
+            While i < datagrid1.BindingContext(datagrid1.DataSource, datagrid1.DataMember).Count
                 If datagrid1.IsSelected(i) Then
                     arr1.Add(i)
                 End If
