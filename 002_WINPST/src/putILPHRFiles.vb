@@ -147,7 +147,7 @@ Public Class putILPHRFiles
             End If
 
             nCount = 0
-            If dsRSoils Is Nothing = False Then
+            If dsRSoils Is Nothing = False AndAlso dsRSoils.Tables.Count > 0 Then
                 nCount = dsRSoils.Tables(0).Rows.Count
                 putLogFunctions.WriteToLogFile("D> putILPHRFiles CreateILPHRFiles dsRSoils rows count=" & nCount.ToString, 2)
             End If
@@ -156,7 +156,7 @@ Public Class putILPHRFiles
             End If
 
             nCount = 0
-            If dsRPests Is Nothing = False Then
+            If dsRPests Is Nothing = False AndAlso dsRPests.Tables.Count > 0 Then
                 nCount = dsRPests.Tables(0).Rows.Count
                 putLogFunctions.WriteToLogFile("D> putILPHRFiles CreateILPHRFiles dsRPests rows count=" & nCount.ToString, 2)
             End If
@@ -165,7 +165,7 @@ Public Class putILPHRFiles
             End If
 
             nCount = 0
-            If dsRInters Is Nothing = False Then
+            If dsRInters Is Nothing = False AndAlso dsRInters.Tables.Count > 0 Then
                 nCount = dsRInters.Tables(0).Rows.Count
                 putLogFunctions.WriteToLogFile("D> putILPHRFiles CreateILPHRFiles dsRInters rows count=" & nCount.ToString, 2)
             End If
