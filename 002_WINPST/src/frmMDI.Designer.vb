@@ -352,7 +352,6 @@ Partial Class frmMDI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(728, 595)
         Me.Controls.Add(Me.StatusBarAdv1)
-        Me.Controls.Add(Me.MdiClient1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.IsMdiContainer = True
         Me.Menu = Me.MainMenu1

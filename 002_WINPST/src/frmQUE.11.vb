@@ -69,7 +69,7 @@ Partial Public Class frmQUE
     ''' </summary>
     Private Sub FillAIGrid()
         Try
-            Dim daAltNames As New OleDbDataAdapter("SELECT PC_CODE, PC_NAME FROM CHEMNAME ORDER BY PC_CODE", OleDbConnection3)
+            Dim daAltNames As New OleDbDataAdapter(New OleDbCommand("SELECT PC_CODE, PC_NAME FROM CHEMNAME ORDER BY PC_CODE", OleDbConnection3))
             daAIs.SelectCommand = New OleDbCommand("SELECT AIS.AI_NAME AS Name, AIS.PC_CODE AS PCCode, CHEMBYPH.PH, CHEMBYPH.HL, " & _
                 "CHEMBYPH.KOC, CHEMBYPH.SOL, AIS.APP_AREA, AIS.APP_METH, AIS.APP_RATE, '' AS PLP, '' AS PSRP, '' AS PARP, " & _
                 "HUMTOX.TOX_PPB AS HumanTox, HUMTOX.TOX_TYPE AS HumanToxType, " & _
@@ -311,7 +311,7 @@ Partial Public Class frmQUE
         Try
             If dtTexture Is Nothing Then
                 dtTexture = New DataTable("TALA")
-                Dim daTexture As New OleDbDataAdapter("SELECT TEXTURE, TEXTNAME FROM TALA", OleDbConnection3)
+                Dim daTexture As New OleDbDataAdapter(New OleDbCommand("SELECT TEXTURE, TEXTNAME FROM TALA", OleDbConnection3))
                 daTexture.Fill(dtTexture)
             End If
             Dim aFound() As DataRow = dtTexture.Select("TEXTURE = '" & sCode.Replace("'", "''") & "'")

@@ -306,8 +306,8 @@ Partial Public Class frmQUE
     Private Sub btnListProducts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnListProducts.Click
         Dim drAI As DataRow = GetTableCurRow(grdAIs)
         If drAI Is Nothing Then Exit Sub
-        Dim daList As New OleDbDataAdapter("SELECT PRODUCTS.PROD_NAME, PRODUCTS.LABEL, FORMULA.PC_PCT FROM PRODUCTS INNER JOIN FORMULA " & _
-            "ON PRODUCTS.REG_NO = FORMULA.REG_NO WHERE FORMULA.PC_CODE = ? ORDER BY PRODUCTS.PROD_NAME", OleDbConnection3)
+        Dim daList As New OleDbDataAdapter(New OleDbCommand("SELECT PRODUCTS.PROD_NAME, PRODUCTS.LABEL, FORMULA.PC_PCT FROM PRODUCTS INNER JOIN FORMULA " & _
+            "ON PRODUCTS.REG_NO = FORMULA.REG_NO WHERE FORMULA.PC_CODE = ? ORDER BY PRODUCTS.PROD_NAME", OleDbConnection3))
         daList.SelectCommand.Parameters.AddWithValue("PC_CODE", drAI("PCCode").ToString)
         Dim dtList As New DataTable("Products")
         Try
