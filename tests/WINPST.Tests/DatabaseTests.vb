@@ -1,0 +1,40 @@
+Imports WINPST
+
+''' <summary>
+''' The shipped databases pass the program's own checks through the OleDb stand-in, and a query of
+''' the program's that joins text with + gives the joined text.
+''' </summary>
+Public Class DatabaseTests
+    ''' <summary>
+    ''' Copies a database the build ships into a folder of its own, since the checks write to it.
+    ''' </summary>
+    Private Shared Function CopyOfShipped(ByVal sName As String) As String
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(sDir)
+        Dim sCopy As String = Path.Combine(sDir, Path.GetFileName(sName))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sName), sCopy)
+        Return sCopy
+    End Function
+
+    <Fact>
+    Public Sub ShippedMainDatabasePassesTheMainDatabaseCheck()
+        Assert.Equal("OK", modScreenFunctions.TestDBMain4Valid(CopyOfShipped("WinPst31.mdb")))
+        Assert.Equal(New Date(2024, 1, 15), modScreenFunctions.MSFPDVPestPropDate)
+    End Sub
+
+    <Fact>
+    Public Sub ShippedSoilDatabasePassesTheSoilDatabaseCheck()
+        Assert.Equal("OK", modScreenFunctions.TestDBSSURGO4Valid(CopyOfShipped("Sample/SSURGO.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub MainDatabaseIsNotTakenForASoilDatabase()
+        Assert.Equal("Not a SSURGO database.", modScreenFunctions.TestDBSSURGO4Valid(CopyOfShipped("WinPst31.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub CachedSoilAreaJoinsStateAndSsaid()
+        Dim ds As DataSet = modScreenFunctions.GetCachedSSURGOInfo(CopyOfShipped("WinPst31.mdb"))
+        Assert.Equal("ma999", ds.Tables("CACHEDInfo").Rows(0)("Area"))
+    End Sub
+End Class
