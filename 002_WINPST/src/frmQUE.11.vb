@@ -110,6 +110,11 @@ Partial Public Class frmQUE
             drAll("TYPE_CODE") = ""
             drAll("TYPE_DESC") = "All"
             DsProdType.Tables("Typename").Rows.InsertAt(drAll, 0)
+            ' Bound to the table itself: Mono's combo box does not follow the designer's
+            ' "Typename." path into the DataSet.
+            cboProdType.DisplayMember = "TYPE_DESC"
+            cboProdType.ValueMember = "TYPE_CODE"
+            cboProdType.DataSource = DsProdType.Tables("Typename")
 
             dsProducts.Tables.Clear()
             adpUserProducts.Fill(dsProducts)
