@@ -49,7 +49,8 @@ Public Class frmBrowse
 
             ' This must run before loadData, because it replaces the connection string set in the
             ' designer.
-            OleDbConnection1.ConnectionString = _sconnect
+            MSFDatabaseSourceName = sgblMainDBPath
+            OleDbConnection1.ConnectionString = MSFMainDBConnectstring
 
             loadData()
             grpBeeSort.Visible = False
@@ -73,6 +74,7 @@ Public Class frmBrowse
                 dvHum.Table = dsHum.Tables("Human")
             End If
 
+            If dsBeeToxData Is Nothing Then LoadBeeToxTable()
             If dsBeeToxData Is Nothing Then
                 StatusBarMessage(Me, mnNotify, MessageTypes.TypeWarning, "Bee Toxicity data - NOT FOUND")
                 ' Disabling the option keeps the bee branches from being reached, since they read
@@ -121,8 +123,8 @@ Public Class frmBrowse
                     End If
                 End If
 
-                ' Clearing the text and setting the index raise TextChanged and
-                ' SelectedIndexChanged, and those call showGridView without a Visible check.
+                ' Clearing the text raises TextChanged, which calls showGridView without a
+                ' Visible check; SelectedIndexChanged calls it only once the form is visible.
                 txtContains.Text = ""
                 cboFind.SelectedIndex = 0
 
@@ -201,7 +203,7 @@ Public Class frmBrowse
 
     Private Sub cboFind_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboFind.SelectedIndexChanged
         Try
-            showGridView()
+            If Me.Visible Then showGridView()
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+cboFind_SelectedIndexChanged")
 
