@@ -128,6 +128,9 @@ Partial Public Class frmQUE
     ''' </summary>
     Public Shared Sub BuildSavedJobTab()
         Try
+            ' Mono's DataGrid, filled before its tab was first shown, shows no rows even later; the
+            ' tab is built on its first visit.
+            If Not m_frmQUE.grdSavedJobs.IsHandleCreated Then Exit Sub
             m_frmQUE.FillSavedJob()
             m_frmQUE.FillJobChems()
             m_frmQUE.FillJobSoils()
