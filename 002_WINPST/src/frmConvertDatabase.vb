@@ -27,8 +27,8 @@ Public Class frmConvertDatabase
     Private Const sSaveRegSoftware As String = "SOFTWARE"
 
     ''' <summary>
-    ''' Each must equal a subkey name under the installer Components key exactly, as doRegLoad
-    ''' compares them with =.
+    ''' Each must equal a subkey name under the installer Components key; doRegLoad compares them
+    ''' with the names in upper case, as Mono's registry gives them in lower case.
     ''' </summary>
     Private Const sProductCodeGUID As String = "8B5AB6A4C5FF07546BDA9D36BBD7DFC0"
     Private Const sWinPstExeGUID As String = "68AD3A5404B92A129C1E59073A2D365C"
@@ -633,7 +633,7 @@ Public Class frmConvertDatabase
                 ' set bWinPst30Found, even if the other four are absent.
                 For Each sSubKeyValue In reg.GetSubKeyNames
                     For n = 0 To UBound(resources)
-                        If sSubKeyValue = resources(n).rscomponentGUID Then
+                        If sSubKeyValue.ToUpper = resources(n).rscomponentGUID Then
                             bWinPst30Found = True
                             sUninstall = sSubKeyValue.ToString
                             putLogFunctions.WriteToLogFile("D> Key found: " & sUninstall.ToString, 2)
