@@ -367,14 +367,6 @@ Partial Public Class dfrmOptions : Inherits System.Windows.Forms.Form
             cboStartScreen.Items.Add("Reports")
             cboStartScreen.Items.Add("Search")
 
-            mCurrentFormState = formState.StateInitial
-            ' A missing main or SSURGO database puts the form in the error state with a prompt to
-            ' locate it.
-            If sLoadMainDBPath = "(... missing ...)" Or sLoadSSURGODBPath = "(... missing ...)" Then
-                sMsgError = "Please locate missing database."
-                mCurrentFormState = formState.StateError
-            End If
-
             Try
                 Dim nDebugLevel As Integer
                 Dim nErrorLevel As Integer
@@ -422,6 +414,14 @@ Partial Public Class dfrmOptions : Inherits System.Windows.Forms.Form
                     rbtnLogDThree.Checked = True
 
             End Select
+            ' Set after the log buttons, whose handlers mark the form changed.
+            mCurrentFormState = formState.StateInitial
+            ' A missing main or SSURGO database puts the form in the error state with a prompt to
+            ' locate it.
+            If sLoadMainDBPath = "(... missing ...)" Or sLoadSSURGODBPath = "(... missing ...)" Then
+                sMsgError = "Please locate missing database."
+                mCurrentFormState = formState.StateError
+            End If
         End Try
     End Sub
 
@@ -651,6 +651,10 @@ Partial Public Class dfrmOptions : Inherits System.Windows.Forms.Form
         If Not dsOptionsChanges Is Nothing Then
             dsOptionsChanges.Dispose()
         End If
+        ' The change sets are the loaded settings themselves, so what was not saved is dropped by
+        ' reading the files again.
+        LoadOptionSettings()
+        LoadPstUpdTables()
 
     End Sub
 

@@ -369,86 +369,19 @@ Partial Public Class frmDataManagement
 
 
     Private Sub grdSelect_PrepareViewStyleInfo(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridPrepareViewStyleInfoEventArgs) Handles grdSelect.PrepareViewStyleInfo
-        Try
-            If e.RowIndex > grdSelect.Model.Rows.HeaderCount Then
-                ' -- Set Row color
-                If e.RowIndex Mod 2 = 0 Then
-                    e.Style.BackColor = Color_RowEven
-                Else
-                    e.Style.BackColor = Color_RowOdd
-                End If
-            End If
-        Catch ex As Exception
-            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_PrepareViewStyleInfo")
-        End Try
+        modCachedGrid.grdSelect_PrepareViewStyleInfo(grdSelect, e, Color_RowEven, Color_RowOdd)
     End Sub
 
     Private Sub grdSelect_CurrentCellActivating(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridCurrentCellActivatingEventArgs) Handles grdSelect.CurrentCellActivating
-        Try
-            'This allows clicking on data to turn checkbox check on check off.
-            If e.RowIndex > grdSelect.Model.Rows.HeaderCount And _
-                e.ColIndex > 2 Then
-                ' Moving activation to the hidden column 0 keeps the read-only data cells to the
-                ' right of the checkbox from becoming the current cell.
-                e.ColIndex = 0
-            End If
-        Catch ex As Exception
-            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CurrentCellActivating")
-        End Try
+        modCachedGrid.grdSelect_CurrentCellActivating(grdSelect, e)
     End Sub
 
     Private Sub grdSelect_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSelect.CurrentCellChanged
-        Dim filterString As String = ""
-        Dim gcCurrentCell As Syncfusion.Windows.Forms.Grid.GridCurrentCell
-        Try
-
-            gcCurrentCell = grdSelect.CurrentCell
-            If gcCurrentCell.RowIndex = 0 Then 'header row selected
-                If gcCurrentCell.ColIndex = grdSelect.NameToColIndex("Selected") Then
-                    ' Checking the header cell of the Selected column checks or unchecks every row
-                    ' to match its value.
-                    CheckAll(CBool(grdSelect.Item(0, grdSelect.NameToColIndex("Selected")).CellValue))
-                End If
-
-                dsCachedData.AcceptChanges()
-            ElseIf grdSelect.Model.Rows.HeaderCount = 1 And _
-                    gcCurrentCell.RowIndex = 1 Then 'filter and first row
-                SetCheckAllCheckBox()
-            Else
-                'a data row selected
-                dsCachedData.AcceptChanges()
-                SetCheckAllCheckBox()
-                grdSelect.RefreshRange(GridRangeInfo.Row(gcCurrentCell.RowIndex))
-            End If
-
-            ' filterString is empty, so this counts rows whose Selected is true. The result is 0
-            ' when the compute returns nothing usable.
-            Dim iCheckedCount As Integer = WinPstCommon.SafeIntegerValue(dsCachedData.Tables(0).Compute("Count(Selected)", filterString & " Selected=true "))
-
-            If iCheckedCount > 0 Then
-                ' The button widens from 112 to 130 so the count fits in its text.
-                btnDeleteCache.Width = 130
-                btnDeleteCache.Enabled = True
-                btnDeleteCache.Text = "&Delete Cached (" & iCheckedCount.ToString & ")"
-            Else
-                btnDeleteCache.Width = 112
-                btnDeleteCache.Enabled = False
-                btnDeleteCache.Text = "&Delete Cached"
-            End If
-
-        Catch ex As Exception
-            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CurrentCellChanged")
-        End Try
+        modCachedGrid.grdSelect_CurrentCellChanged(grdSelect, dsCachedData, btnDeleteCache, AddressOf CheckAll, AddressOf SetCheckAllCheckBox)
     End Sub
 
     Private Sub grdSelect_CheckBoxClick(ByVal sender As Object, ByVal e As Syncfusion.Windows.Forms.Grid.GridCellClickEventArgs) Handles grdSelect.CheckBoxClick
-        Try
-            ' Moving the current cell onto the clicked checkbox makes CurrentCellChanged run,
-            ' which refreshes the check-all box and the delete count.
-            grdSelect.CurrentCell.MoveTo(e.RowIndex, e.ColIndex)
-        Catch ex As Exception
-            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CheckBoxClick")
-        End Try
+        modCachedGrid.grdSelect_CheckBoxClick(grdSelect, e)
     End Sub
 
 #End Region 'tab maintenance

@@ -22,32 +22,8 @@ Partial Public Class frmDataManagement
     End Sub
 
     Private Sub grdSelect_CurrentCellKeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles grdSelect.CurrentCellKeyPress
-        Try
-
-            Dim cell As Syncfusion.Windows.Forms.Grid.GridCurrentCell = Me.grdSelect.CurrentCell
-
-            ' Applies only to the first data row of the Selected column when there is exactly one
-            ' header row.
-            If Me.grdSelect.Model.Rows.HeaderCount = 1 AndAlso cell.RowIndex = 1 AndAlso cell.ColIndex = grdSelect.NameToColIndex("Selected") Then
-                ' Once the editor holds any text, every further key is blocked, so the entry is at
-                ' most one character.
-                If ("" & cell.Renderer.ControlText).Length > 0 Then
-                    e.Handled = True
-                ElseIf Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) Then
-                    e.Handled = True
-
-                ElseIf Char.IsDigit(e.KeyChar) Then
-                    ' Digits 2 to 9 are rejected. Only 0, 1 and control keys such as Backspace get
-                    ' through.
-                    If "23456789".IndexOf(e.KeyChar) > -1 Then
-                        e.Handled = True
-                    End If
-                End If
-            End If
-        Catch ex As Exception
-            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSelect_CurrentCellKeyPress")
-        End Try
-    End Sub  'grdSelect_CurrentCellKeyPress
+        modCachedGrid.grdSelect_CurrentCellKeyPress(grdSelect, e)
+    End Sub
 
     Private Sub CheckAll(ByVal booCheckValue As Boolean)
 

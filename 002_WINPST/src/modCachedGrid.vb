@@ -2,7 +2,7 @@ Imports Syncfusion.Windows.Forms.Grid
 
 ''' <summary>
 ''' The grid of cached soil survey areas, which Data Management and Options both show: its loading,
-''' columns, editing and header check box, shared by the two forms.
+''' columns, row colours, editing, header check box and delete button, shared by the two forms.
 ''' </summary>
 Module modCachedGrid
 
@@ -187,5 +187,116 @@ Module modCachedGrid
             WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_SaveCellInfo")
         End Try
     End Sub  'grdSelect_SaveCellInfo
+
+    Friend Sub grdSelect_PrepareViewStyleInfo(ByVal grdSelect As GridDataBoundGrid, ByVal e As Syncfusion.Windows.Forms.Grid.GridPrepareViewStyleInfoEventArgs, ByVal Color_RowEven As Color, ByVal Color_RowOdd As Color)
+        Try
+            If e.RowIndex > grdSelect.Model.Rows.HeaderCount Then
+                ' -- Set Row color
+                If e.RowIndex Mod 2 = 0 Then
+                    e.Style.BackColor = Color_RowEven
+                Else
+                    e.Style.BackColor = Color_RowOdd
+                End If
+            End If
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_PrepareViewStyleInfo")
+        End Try
+    End Sub
+
+    Friend Sub grdSelect_CurrentCellActivating(ByVal grdSelect As GridDataBoundGrid, ByVal e As Syncfusion.Windows.Forms.Grid.GridCurrentCellActivatingEventArgs)
+        Try
+            'This allows clicking on data to turn checkbox check on check off.
+            If e.RowIndex > grdSelect.Model.Rows.HeaderCount And _
+                e.ColIndex > 2 Then
+                ' Moving activation to the hidden column 0 keeps the read-only data cells to the
+                ' right of the checkbox from becoming the current cell.
+                e.ColIndex = 0
+            End If
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_CurrentCellActivating")
+        End Try
+    End Sub
+
+    Friend Sub grdSelect_CurrentCellChanged(ByVal grdSelect As GridDataBoundGrid, ByVal dsCachedData As DataSet, ByVal btnDeleteCache As Button, ByVal CheckAll As Action(Of Boolean), ByVal SetCheckAllCheckBox As Action)
+        Dim filterString As String = ""
+        Dim gcCurrentCell As Syncfusion.Windows.Forms.Grid.GridCurrentCell
+        Try
+
+            gcCurrentCell = grdSelect.CurrentCell
+            If gcCurrentCell.RowIndex = 0 Then 'header row selected
+                If gcCurrentCell.ColIndex = grdSelect.NameToColIndex("Selected") Then
+                    ' Checking the header cell of the Selected column checks or unchecks every row
+                    ' to match its value.
+                    CheckAll(CBool(grdSelect.Item(0, grdSelect.NameToColIndex("Selected")).CellValue))
+                End If
+
+                dsCachedData.AcceptChanges()
+            ElseIf grdSelect.Model.Rows.HeaderCount = 1 And _
+                    gcCurrentCell.RowIndex = 1 Then 'filter and first row
+                SetCheckAllCheckBox()
+            Else
+                'a data row selected
+                dsCachedData.AcceptChanges()
+                SetCheckAllCheckBox()
+                grdSelect.RefreshRange(GridRangeInfo.Row(gcCurrentCell.RowIndex))
+            End If
+
+            ' filterString is empty, so this counts rows whose Selected is true. The result is 0
+            ' when the compute returns nothing usable.
+            Dim iCheckedCount As Integer = WinPstCommon.SafeIntegerValue(dsCachedData.Tables(0).Compute("Count(Selected)", filterString & " Selected=true "))
+
+            If iCheckedCount > 0 Then
+                ' The button widens from 112 to 130 so the count fits in its text.
+                btnDeleteCache.Width = 130
+                btnDeleteCache.Enabled = True
+                btnDeleteCache.Text = "&Delete Cached (" & iCheckedCount.ToString & ")"
+            Else
+                btnDeleteCache.Width = 112
+                btnDeleteCache.Enabled = False
+                btnDeleteCache.Text = "&Delete Cached"
+            End If
+
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_CurrentCellChanged")
+        End Try
+    End Sub
+
+    Friend Sub grdSelect_CheckBoxClick(ByVal grdSelect As GridDataBoundGrid, ByVal e As Syncfusion.Windows.Forms.Grid.GridCellClickEventArgs)
+        Try
+            ' Moving the current cell onto the clicked checkbox makes CurrentCellChanged run,
+            ' which refreshes the check-all box and the delete count.
+            grdSelect.CurrentCell.MoveTo(e.RowIndex, e.ColIndex)
+        Catch ex As Exception
+            putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_CheckBoxClick")
+        End Try
+    End Sub
+
+    Friend Sub grdSelect_CurrentCellKeyPress(ByVal grdSelect As GridDataBoundGrid, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        Try
+
+            Dim cell As Syncfusion.Windows.Forms.Grid.GridCurrentCell = grdSelect.CurrentCell
+
+            ' Applies only to the first data row of the Selected column when there is exactly one
+            ' header row.
+            If grdSelect.Model.Rows.HeaderCount = 1 AndAlso cell.RowIndex = 1 AndAlso cell.ColIndex = grdSelect.NameToColIndex("Selected") Then
+                ' Once the editor holds any text, every further key is blocked, so the entry is at
+                ' most one character.
+                If ("" & cell.Renderer.ControlText).Length > 0 Then
+                    e.Handled = True
+                ElseIf Not Char.IsDigit(e.KeyChar) And Not Char.IsControl(e.KeyChar) Then
+                    e.Handled = True
+
+                ElseIf Char.IsDigit(e.KeyChar) Then
+                    ' Digits 2 to 9 are rejected. Only 0, 1 and control keys such as Backspace get
+                    ' through.
+                    If "23456789".IndexOf(e.KeyChar) > -1 Then
+                        e.Handled = True
+                    End If
+                End If
+            End If
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, "modCachedGrid" & "+grdSelect_CurrentCellKeyPress")
+        End Try
+    End Sub  'grdSelect_CurrentCellKeyPress
 
 End Module

@@ -5,7 +5,8 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     ''' <summary>
     ''' A bordered box holding a TextBox (placed by the form) and the child buttons, which stand at
-    ''' the right edge. Text is the TextBox's text, read and written.
+    ''' the right edge. Text is the TextBox's text, read and written, and TextChanged is raised
+    ''' whenever that text changes.
     ''' </summary>
     Public Class ButtonEdit
         Inherits UserControl
@@ -18,6 +19,7 @@ Namespace Syncfusion.Windows.Forms.Tools
             BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
             BackColor = SystemColors.Window
             Controls.Add(TextBox)
+            AddHandler TextBox.TextChanged, Sub(sender As Object, e As EventArgs) OnTextChanged(e)
         End Sub
 
         Public Overrides Property Text As String
