@@ -1148,12 +1148,11 @@ Partial Class frmDataManagement
         'DataBaseFileDialog
         '
         Me.DataBaseFileDialog.AddExtension = False
-        Me.DataBaseFileDialog.Filter = "MS Access|*.MDB"
+        Me.DataBaseFileDialog.Filter = "MS Access|*.MDB;*.mdb"
         '
         'btnCancel
         '
         Me.btnCancel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnCancel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnCancel.Location = New System.Drawing.Point(588, 540)

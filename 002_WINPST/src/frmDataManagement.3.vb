@@ -176,6 +176,9 @@ Partial Public Class frmDataManagement
             If Me.sLoadMainDBPath <> sgblMainDBPath Then
                 Me.sLoadMainDBPath = sgblMainDBPath
             End If
+            ' Set here, after the paths are put back: Mono closes a dialog as soon as a button
+            ' sets its DialogResult, before the button's Click handler runs.
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, ToString() & "+btnCancel_Click")

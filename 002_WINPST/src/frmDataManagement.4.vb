@@ -52,14 +52,14 @@ Partial Public Class frmDataManagement
             If File.Exists(sToFile) = False Then
                 ' Answering No leaves sgblMainDBPath and the saved file unchanged.
                 If MsgBox("There appears to be something wrong with the main DB path or filename. Save anyway?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    SaveTextFile(Application.StartupPath & "\SetMainDBPath.txt", sToFile, False)
+                    SaveTextFile(Application.StartupPath & "\setmaindbpath.txt", sToFile, False)
                     sgblMainDBPath = sToFile
                 Else
                     saveError = True
                 End If
 
             Else
-                SaveTextFile(Application.StartupPath & "\SetMainDBPath.txt", sToFile, False)
+                SaveTextFile(Application.StartupPath & "\setmaindbpath.txt", sToFile, False)
                 sgblMainDBPath = sToFile
             End If
 
@@ -70,14 +70,14 @@ Partial Public Class frmDataManagement
 
                 If File.Exists(sToFile) = False Then
                     If MsgBox("There appears to be something wrong with the SSURGO DB path or filename. Save anyway?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        SaveTextFile(Application.StartupPath & "\SetSSURGODBPath.txt", sToFile, False)
+                        SaveTextFile(Application.StartupPath & "\setssurgodbpath.txt", sToFile, False)
                         sgblSSURGODBPath = sToFile
                     Else
                         saveError = True
                     End If
 
                 Else
-                    SaveTextFile(Application.StartupPath & "\SetSSURGODBPath.txt", sToFile, False)
+                    SaveTextFile(Application.StartupPath & "\setssurgodbpath.txt", sToFile, False)
                     sgblSSURGODBPath = sToFile
                 End If
 

@@ -326,7 +326,7 @@ Partial Public Class frmDataManagement
                 txtDataVersion.Text = MSFPDVDataVersion.ToString.Trim
                 txtPestPropDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVPestPropDate)
                 txtHumanToxDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVHumanToxDate)
-                txtFishToxDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVPestPropDate)
+                txtFishToxDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVFishToxDate)
                 txtEPARegDate.Text = String.Format("{0:MM\/dd\/yyyy}", MSFPDVEPARegDate)
             End If
 
