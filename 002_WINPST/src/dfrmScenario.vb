@@ -171,8 +171,8 @@ Public Class dfrmScenario
                 Catch ex As Exception
                 Finally
                     ' Runs whether the save succeeded or not, so the dialog always closes after a
-                    ' non-empty name.
-                    Me.Dispose()
+                    ' non-empty name; closing the modal dialog gives its owner back.
+                    Me.DialogResult = DialogResult.OK
                 End Try
             Else
                 MsgBox(" What about the Jobname? ")

@@ -8,6 +8,9 @@ Partial Public Class frmQUE
     Private dtTexture As DataTable
     Private dtDirtyAIs As New ArrayList
     Private dtDirtyProducts As New ArrayList
+    ' The scenario row last clicked (grdSavedJobs_MouseUp): once its table is refilled, Mono's
+    ' DataGrid keeps CurrentRowIndex at 0 whatever row is clicked.
+    Private iScenarioRow As Integer
 
     ''' <summary>
     ''' Fills the soil tab from the soil survey areas chosen in SiteOptions (all areas of the soil
@@ -111,7 +114,9 @@ Partial Public Class frmQUE
             drAll("TYPE_DESC") = "All"
             DsProdType.Tables("Typename").Rows.InsertAt(drAll, 0)
             ' Bound to the table itself: Mono's combo box does not follow the designer's
-            ' "Typename." path into the DataSet.
+            ' "Typename." path into the DataSet. The old binding goes first: on a rebuilt screen
+            ' naming the members would move the empty combo to the list's position and throw.
+            cboProdType.DataSource = Nothing
             cboProdType.DisplayMember = "TYPE_DESC"
             cboProdType.ValueMember = "TYPE_CODE"
             cboProdType.DataSource = DsProdType.Tables("Typename")
@@ -205,8 +210,8 @@ Partial Public Class frmQUE
     Private Sub SyncronizeScenarioGrids()
         Try
             Dim sFilter As String = "JobName = ''"
-            If grdSavedJobs.CurrentRowIndex >= 0 AndAlso grdSavedJobs.CurrentRowIndex < dvSavedJobs.Count Then
-                sFilter = "JobName = '" & dvSavedJobs(grdSavedJobs.CurrentRowIndex)("JobName").ToString.Replace("'", "''") & "'"
+            If iScenarioRow >= 0 AndAlso iScenarioRow < dvSavedJobs.Count Then
+                sFilter = "JobName = '" & dvSavedJobs(iScenarioRow)("JobName").ToString.Replace("'", "''") & "'"
             End If
             dvSavedSoils.RowFilter = sFilter
             dvSavedChems.RowFilter = sFilter

@@ -238,7 +238,11 @@ Partial Public Class frmQUE
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Me.Close()
+        Try
+            Me.Close()
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnClose_Click")
+        End Try
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnHelp.Click
@@ -272,8 +276,8 @@ Partial Public Class frmQUE
     Private Sub btnScenarioDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnScenarioDelete.Click
         Dim cmdDelete As New OleDbCommand
         Try
-            If grdSavedJobs.CurrentRowIndex < 0 OrElse grdSavedJobs.CurrentRowIndex >= dvSavedJobs.Count Then Exit Sub
-            Dim sJobName As String = dvSavedJobs(grdSavedJobs.CurrentRowIndex)("JobName").ToString
+            If iScenarioRow < 0 OrElse iScenarioRow >= dvSavedJobs.Count Then Exit Sub
+            Dim sJobName As String = dvSavedJobs(iScenarioRow)("JobName").ToString
             If MDMsgBox("Delete the scenario " & sJobName & "?", "Delete Scenario", MDMsgBoxStyleEnum.MsgYesNo) <> DialogResult.Yes Then Exit Sub
             If OleDbConnection1.State = ConnectionState.Closed Then OleDbConnection1.Open()
             cmdDelete.Connection = OleDbConnection1
@@ -282,7 +286,6 @@ Partial Public Class frmQUE
                 cmdDelete.CommandText = "DELETE FROM " & sTable & " WHERE JobName = ?"
                 cmdDelete.ExecuteNonQuery()
             Next
-            OleDbConnection1.Close()
             BuildSavedJobTab()
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnScenarioDelete_Click")
@@ -292,32 +295,42 @@ Partial Public Class frmQUE
     End Sub
 
     Private Sub btnAltNames_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAltNames.Click
-        Dim drAI As DataRow = GetTableCurRow(grdAIs)
-        If drAI Is Nothing Then Exit Sub
-        Dim dvNames As New DataView(dtAIAltName, "PC_CODE = '" & drAI("PCCode").ToString.Replace("'", "''") & "'", "PC_NAME", DataViewRowState.CurrentRows)
-        ShowBrowse("Alternate names of " & drAI("Name").ToString, dvNames)
+        Try
+            Dim drAI As DataRow = GetTableCurRow(grdAIs)
+            If drAI Is Nothing Then Exit Sub
+            Dim dvNames As New DataView(dtAIAltName, "PC_CODE = '" & drAI("PCCode").ToString.Replace("'", "''") & "'", "PC_NAME", DataViewRowState.CurrentRows)
+            ShowBrowse("Alternate names of " & drAI("Name").ToString, dvNames)
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnAltNames_Click")
+        End Try
     End Sub
 
     Private Sub btnListProducts_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnListProducts.Click
-        Dim drAI As DataRow = GetTableCurRow(grdAIs)
-        If drAI Is Nothing Then Exit Sub
-        Dim daList As New OleDbDataAdapter(New OleDbCommand("SELECT PRODUCTS.PROD_NAME, PRODUCTS.LABEL, FORMULA.PC_PCT FROM PRODUCTS INNER JOIN FORMULA " & _
-            "ON PRODUCTS.REG_NO = FORMULA.REG_NO WHERE FORMULA.PC_CODE = ? ORDER BY PRODUCTS.PROD_NAME", OleDbConnection3))
-        daList.SelectCommand.Parameters.AddWithValue("PC_CODE", drAI("PCCode").ToString)
-        Dim dtList As New DataTable("Products")
         Try
+            Dim drAI As DataRow = GetTableCurRow(grdAIs)
+            If drAI Is Nothing Then Exit Sub
+            Dim daList As New OleDbDataAdapter(New OleDbCommand("SELECT PRODUCTS.PROD_NAME, PRODUCTS.LABEL, FORMULA.PC_PCT FROM PRODUCTS INNER JOIN FORMULA " & _
+                "ON PRODUCTS.REG_NO = FORMULA.REG_NO WHERE FORMULA.PC_CODE = ? ORDER BY PRODUCTS.PROD_NAME", OleDbConnection3))
+            daList.SelectCommand.Parameters.AddWithValue("PC_CODE", drAI("PCCode").ToString)
+            Dim dtList As New DataTable("Products")
             daList.Fill(dtList)
+            ShowBrowse("Products with " & drAI("Name").ToString, dtList.DefaultView)
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnListProducts_Click")
         Finally
             OleDbConnection3.Close()
         End Try
-        ShowBrowse("Products with " & drAI("Name").ToString, dtList.DefaultView)
     End Sub
 
     Private Sub btnListAIs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnListAIs.Click
-        Dim drProduct As DataRow = GetTableCurRow(grdProducts)
-        If drProduct Is Nothing Then Exit Sub
-        Dim dvAIs As New DataView(dtProducts, "Reg_No = '" & drProduct("Reg_No").ToString.Replace("'", "''") & "'", "PC_Name", DataViewRowState.CurrentRows)
-        ShowBrowse("Active ingredients of " & drProduct("Prod_Name").ToString, dvAIs)
+        Try
+            Dim drProduct As DataRow = GetTableCurRow(grdProducts)
+            If drProduct Is Nothing Then Exit Sub
+            Dim dvAIs As New DataView(dtProducts, "Reg_No = '" & drProduct("Reg_No").ToString.Replace("'", "''") & "'", "PC_Name", DataViewRowState.CurrentRows)
+            ShowBrowse("Active ingredients of " & drProduct("Prod_Name").ToString, dvAIs)
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnListAIs_Click")
+        End Try
     End Sub
 
     Private Sub ShowBrowse(ByVal sTitle As String, ByVal dvList As DataView)
@@ -366,33 +379,61 @@ Partial Public Class frmQUE
     End Sub
 
     Private Sub chkSoilRatings_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSoilRatings.CheckedChanged
-        ShowGridCols(grdQUESoil, chkSoilRatings.Checked, "SLP", "SSRP", "SARP")
+        Try
+            ShowGridCols(grdQUESoil, chkSoilRatings.Checked, "SLP", "SSRP", "SARP")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkSoilRatings_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkSoilManage_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSoilManage.CheckedChanged
-        ShowGridCols(grdQUESoil, chkSoilManage.Checked, "USER_OM", "USER_DEPTH")
+        Try
+            ShowGridCols(grdQUESoil, chkSoilManage.Checked, "USER_OM", "USER_DEPTH")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkSoilManage_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkSoilProps_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSoilProps.CheckedChanged
-        ShowGridCols(grdQUESoil, chkSoilProps.Checked, "TEXTURE", "HYDRO", "KFACT", "SLOPEGR15", "CRACKSGR24", "HWT_LT_24", _
-            "H1_DEPTH", "OM_H", "OM_L", "PHH", "PHL", "ROCKDEPH", "ROCKDEPL", "SHRINKSW", "SLOPE_H", "SLOPE_L", _
-            "WTBEG", "WTDEPH", "WTDEPL", "WTEND", "WTKIND")
+        Try
+            ShowGridCols(grdQUESoil, chkSoilProps.Checked, "TEXTURE", "HYDRO", "KFACT", "SLOPEGR15", "CRACKSGR24", "HWT_LT_24", _
+                "H1_DEPTH", "OM_H", "OM_L", "PHH", "PHL", "ROCKDEPH", "ROCKDEPL", "SHRINKSW", "SLOPE_H", "SLOPE_L", _
+                "WTBEG", "WTDEPH", "WTDEPL", "WTEND", "WTKIND")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkSoilProps_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkAIRatings_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAIRatings.CheckedChanged
-        ShowGridCols(grdAIs, chkAIRatings.Checked, "PLP", "PSRP", "PARP", "EATHuman", "EATMATC", "EATSTV")
+        Try
+            ShowGridCols(grdAIs, chkAIRatings.Checked, "PLP", "PSRP", "PARP", "EATHuman", "EATMATC", "EATSTV")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkAIRatings_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkAIProps_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAIProps.CheckedChanged
-        ShowGridCols(grdAIs, chkAIProps.Checked, "PH", "HL", "KOC", "SOL", "HumanTox", "HumanToxType", "MATC", "STV")
+        Try
+            ShowGridCols(grdAIs, chkAIProps.Checked, "PH", "HL", "KOC", "SOL", "HumanTox", "HumanToxType", "MATC", "STV")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkAIProps_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkAIManage_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkAIManage.CheckedChanged
-        ShowGridCols(grdAIs, chkAIManage.Checked, "APP_AREA", "APP_METH", "APP_RATE")
+        Try
+            ShowGridCols(grdAIs, chkAIManage.Checked, "APP_AREA", "APP_METH", "APP_RATE")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkAIManage_CheckedChanged")
+        End Try
     End Sub
 
     Private Sub chkProdManage_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkProdManage.CheckedChanged
-        ShowGridCols(grdProducts, chkProdManage.Checked, "App_Area", "APP_METH", "APP_RATE")
+        Try
+            ShowGridCols(grdProducts, chkProdManage.Checked, "App_Area", "APP_METH", "APP_RATE")
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+chkProdManage_CheckedChanged")
+        End Try
     End Sub
 
     ''' <summary>
@@ -400,12 +441,24 @@ Partial Public Class frmQUE
     ''' turns it on again.
     ''' </summary>
     Private Sub grdQUESoil_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdQUESoil.MouseUp
-        If grdQUESoil.HitTest(e.X, e.Y).Type = DataGrid.HitTestType.Cell Then grdQUESoil.SelectEntireRow = True
+        Try
+            If grdQUESoil.HitTest(e.X, e.Y).Type = DataGrid.HitTestType.Cell Then grdQUESoil.SelectEntireRow = True
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdQUESoil_MouseUp")
+        End Try
     End Sub
 
     Private Sub grdSavedJobs_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles grdSavedJobs.MouseUp
-        If grdSavedJobs.HitTest(e.X, e.Y).Type = DataGrid.HitTestType.Cell Then grdSavedJobs.SelectEntireRow = True
-        SyncronizeScenarioGrids()
+        Try
+            Dim hti As DataGrid.HitTestInfo = grdSavedJobs.HitTest(e.X, e.Y)
+            If hti.Type = DataGrid.HitTestType.Cell Then
+                grdSavedJobs.SelectEntireRow = True
+                iScenarioRow = hti.Row
+            End If
+            SyncronizeScenarioGrids()
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+grdSavedJobs_MouseUp")
+        End Try
     End Sub
 
 #End Region

@@ -47,6 +47,21 @@ Partial Public Class frmQUE
             Dim NoWEBData As SYS.Exception
 
             putLogFunctions.WriteToLogFile("E> frmQUE_Load", 1)
+            ' The status message below lets waiting mouse moves through, and a screen rebuilt under
+            ' the pointer gets them: the grid's MouseMove handlers need the tooltips and the soil
+            ' table style by then.
+            loadToolTips()
+            frmQueToolTip = New SWF.ToolTip 'Creates a new tooltip
+            frmQueToolTip1 = New SWF.ToolTip 'Creates a new tooltip
+            frmQueToolTip.Active = True 'Makes the tooltip window active
+            frmQueToolTip.ShowAlways = True
+            frmQueToolTip.AutomaticDelay = nOtherControlsPopup
+            frmQueToolTip.AutoPopDelay = nOtherControlsRVisible
+            frmQueToolTip1.Active = True 'Makes the tooltip window active
+            frmQueToolTip1.ShowAlways = True
+            frmQueToolTip1.AutomaticDelay = nGridColumnHeadersPopup
+            frmQueToolTip1.AutoPopDelay = nGridColumnHeadersRVisible
+            AddSoilTableStyle(grdQUESoil)
             ' The update notice is shown only on the first load while MSFPUSoilsTabCnt is 0; the
             ' count is raised so later loads show the loading message instead.
             If MSFPUNewer And MSFPUSoilsTabCnt = 0 Then
@@ -55,7 +70,6 @@ Partial Public Class frmQUE
             Else
                 WinPstCommon.StatusBarMessage(Me, mnNotify, MessageTypes.TypeWarning, "Loading Soils data, please wait ...") 'Loading Soils data.
             End If
-            loadToolTips()
             LoadOptionSettings()
             ' Jet 4.0 string for the main database with shared open mode. All four connections are
             ' given this same string before FillSoilGrid runs.
@@ -82,16 +96,7 @@ Partial Public Class frmQUE
             OleDbConnection3.ConnectionString = _sconnect
             OleDbConnection4.ConnectionString = _sconnect
             FillSoilGrid()
-            frmQueToolTip = New SWF.ToolTip 'Creates a new tooltip
-            frmQueToolTip1 = New SWF.ToolTip 'Creates a new tooltip
-            frmQueToolTip.Active = True 'Makes the tooltip window active
-            frmQueToolTip.ShowAlways = True
-            frmQueToolTip.AutomaticDelay = nOtherControlsPopup
-            frmQueToolTip.AutoPopDelay = nOtherControlsRVisible
-            frmQueToolTip1.Active = True 'Makes the tooltip window active
-            frmQueToolTip1.ShowAlways = True
-            frmQueToolTip1.AutomaticDelay = nGridColumnHeadersPopup
-            frmQueToolTip1.AutoPopDelay = nGridColumnHeadersRVisible
+            cboFindSoils.SelectedIndex = 0
 
             ' Column order sets each column's index, so subitems added to these lists must follow
             ' this order.

@@ -17,6 +17,7 @@ Partial Public Class frmQUE
             ' the current filter.
             If grdSavedJobs.VisibleRowCount >= 1 Then
                 grdSavedJobs.Select(0)
+                iScenarioRow = 0
                 Call SyncronizeScenarioGrids()
             End If
         Catch ex As Exception
@@ -159,6 +160,7 @@ Partial Public Class frmQUE
                         ' AISearch keeps the last applied clause. strSQL is cleared in Finally.
                         AISearch = strSQL
                         grdAIs.DataSource.RowFilter = AIFilter & AISearch
+                        grdAIs.ScrollToRow(0)
                     Else
                         ' This clears AIFilter too, so every AI row shows until the text narrows
                         ' the match.
@@ -212,6 +214,7 @@ Partial Public Class frmQUE
             ProductSearch = strSQL
             'set the filter for the product grid 
             grdProducts.DataSource.RowFilter = ProductFilter & ProductSearch
+            grdProducts.ScrollToRow(0)
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+FilterProductsGrid")
             ' Unlike the other filters, a failure here is also shown to the user.
@@ -250,6 +253,7 @@ Partial Public Class frmQUE
             End If
             SoilSearch = strSQL
             grdQUESoil.DataSource.RowFilter = SoilFilter & SoilPCTFilter & SoilSearch
+            grdQUESoil.ScrollToRow(0)
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+FilterSoilsGrid")
         End Try
@@ -332,6 +336,7 @@ Partial Public Class frmQUE
                 locateSoilRecs()
             Else
                 FilterSoilsGrid()
+                txtSoilsContains.Focus()
             End If
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+txtSoilsContains_TextChanged")
@@ -364,6 +369,7 @@ Partial Public Class frmQUE
                 LocateProdRecs()
             Else
                 FilterProductsGrid()
+                txtProductsContains.Focus()
             End If
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+txtProductsContains_TextChanged")
@@ -379,6 +385,7 @@ Partial Public Class frmQUE
                     LocateAIsRow()
                 Else
                     FilterAIsGrid()
+                    txtAIsContains.Focus()
                 End If
             End If
             ' This runs after the filter, so the Finally block in FilterAIsGrid cannot leave

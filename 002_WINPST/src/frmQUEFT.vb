@@ -59,7 +59,7 @@ Partial Public Class frmQUE
                         ' with its own values.
                         If Me.grdProducts.Item(I, iProd) = sProductName Then
                             If Me.grdProducts.Item(I, iReg) = sRegNo Then
-                                dr = Me.dsProducts.Tables(1).Rows(I)
+                                dr = Me.dvProducts(I).Row
                                 dr.BeginEdit()
                                 dr(iAppArea) = sAppArea
                                 dr(iAppMeth) = sAppMeth

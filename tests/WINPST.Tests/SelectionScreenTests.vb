@@ -116,22 +116,42 @@ Public Class SelectionScreenTests
     Public Sub SavedScenarioComesBackIntoTheQueue()
         QueueTwoSoilsAndTwoPesticides()
         Dim dlg As dfrmScenario = dfrmScenario.GetInstance()
-        dlg.Show()
-        dlg.editScenario.Text = "Test scenario"
-        dlg.editScenario.DataBindings("Text").WriteValue()
-        dlg.btnUpdate.PerformClick()
+        AddHandler dlg.Shown, Sub() dlg.BeginInvoke(New MethodInvoker(Sub()
+                                                                        dlg.editScenario.Text = "Test scenario"
+                                                                        dlg.editScenario.DataBindings("Text").WriteValue()
+                                                                        dlg.btnUpdate.PerformClick()
+                                                                    End Sub))
+        ' OK ends the modal dialog, as Save Scenario shows it.
+        Assert.Equal(DialogResult.OK, dlg.ShowDialog(frm))
 
         frm.lvSoils.Items.Cast(Of ListViewItem).ToList.ForEach(Sub(i) i.Selected = True)
         frm.lvChemicals.Items.Cast(Of ListViewItem).ToList.ForEach(Sub(i) i.Selected = True)
         frm.btnRemove.PerformClick()
         prg.ShowTab(frm.tabScenario)
-        frm.dvSavedJobs.RowFilter = "JobName = 'Test scenario'"
-        frm.grdSavedJobs.CurrentRowIndex = 0
-        prg.Raise("SyncronizeScenarioGrids")
+        ' A click on the new scenario, the second row, picks it.
+        Dim rc As Drawing.Rectangle = frm.grdSavedJobs.GetCellBounds(1, 0)
+        frm.grdSavedJobs.GetType().GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.grdSavedJobs, {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, rc.Y + 2, 0)})
+        Assert.Equal("Test scenario", frm.dvSavedSoils(0)("JobName"))
         frm.btnAdd.PerformClick()
         Assert.Equal(2, frm.lvSoils.Items.Count)
         Assert.Equal(2, frm.lvChemicals.Items.Count)
         Assert.Equal(4, frm.lstvwInteractions.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MovingOverAFilteredProductGridLeavesOtherProductsManagementAlone()
+        ToolsTests.Sqlite(prg.sMainDB, "DELETE FROM USERProducts;")
+        prg.ShowTab(frm.tabProducts)
+        prg.Raise("FillProdTypeCombo")
+        ' Herbicides only: Examplex 50 WP comes first in the view, Demo-Phos 8E first in the table.
+        frm.cboProdType.SelectedValue = "H"
+        frm.grdProducts.CurrentRowIndex = 0
+        prg.Raise("syncProductManagement")
+        prg.ShowTab(frm.tabSoils)
+        ' Read back from PRODUCTS.
+        prg.Raise("FillProdTypeCombo")
+        Dim drDemo As DataRow = frm.dtProducts.Select("Prod_Name = 'Demo-Phos 8E'")(0)
+        Assert.Equal({"Banded", "Foliar"}, {drDemo("App_Area"), drDemo("APP_METH")})
     End Sub
 End Class
 

@@ -12,7 +12,7 @@ Public Class ToolsTests
         Return Path.Combine(sDir, sName)
     End Function
 
-    Private Shared Sub Sqlite(ByVal sFile As String, ByVal sSql As String)
+    Friend Shared Sub Sqlite(ByVal sFile As String, ByVal sSql As String)
         Using p As Process = Process.Start(New ProcessStartInfo("sqlite3", """" & sFile & """") With {.UseShellExecute = False, .RedirectStandardInput = True})
             p.StandardInput.Write(sSql)
             p.StandardInput.Close()
