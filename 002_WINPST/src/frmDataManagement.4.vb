@@ -286,6 +286,7 @@ Partial Public Class frmDataManagement
             End If
 
             If DataBaseFileDialog.ShowDialog() = DialogResult.OK Then
+                Dim sEarlierSSURGODBPath As String = sLoadSSURGODBPath
                 If bLoadUseSSURGODB = True Then
                     sLoadSSURGODBPath = DataBaseFileDialog.FileName
                     Me.cboSSURGOCached.Text = sLoadSSURGODBPath.ToString
@@ -300,7 +301,8 @@ Partial Public Class frmDataManagement
                 sError = modScreenFunctions.TestDBSSURGO4Valid(sLoadSSURGODBPath)
                 If sError <> "OK" Then
                     ' A result starting with "Template" is reported under its own title. Like any
-                    ' non-"OK" result, it leaves the list unrefreshed.
+                    ' non-"OK" result, it leaves the list unrefreshed and the earlier soil database
+                    ' in place.
                     If sError.StartsWith("Template") = True Then
                         sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(sLoadSSURGODBPath) _
                                 & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(sLoadSSURGODBPath)
@@ -309,6 +311,11 @@ Partial Public Class frmDataManagement
                         sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(sLoadSSURGODBPath) _
                                 & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(sLoadSSURGODBPath)
                         dlgResult = MDMsgBox(sMsg, "SSURGO Database Error", MDMsgBoxStyleEnum.Msg, "Databases\SSURGO_Database.htm", "", False)
+                    End If
+                    If bLoadUseSSURGODB = True Then
+                        sLoadSSURGODBPath = sEarlierSSURGODBPath
+                        Me.cboSSURGOCached.Text = sEarlierSSURGODBPath
+                        Me.txtssurgopath.Text = sEarlierSSURGODBPath
                     End If
 
                 Else

@@ -706,8 +706,8 @@ Public Class frmMDI
         Try
             Cursor.Current = Cursors.WaitCursor
             xfrmSearch = New frmSrchCriteria
-            xfrmSearch.Show()
             xfrmSearch.MdiParent = Me
+            xfrmSearch.Show()
             Cursor.Current = Cursors.Default
             ' Set after MdiParent, so the position is relative to this window's client area.
             xfrmSearch.Location = New Point(120, 100)

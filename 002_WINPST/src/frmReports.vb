@@ -119,6 +119,14 @@ Public Class frmReports
     End Sub
 
     ''' <summary>
+    ''' Closed without OK: the choices made here are dropped, and the next opening reads those of the
+    ''' last OK back from RptOptions.xml.
+    ''' </summary>
+    Private Sub frmReports_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If Me.DialogResult <> DialogResult.OK Then frmMDI.xxRptOptions.Clear()
+    End Sub
+
+    ''' <summary>
     ''' Keeps the Show box's choices in the option of the report they were shown for.
     ''' </summary>
     Private Sub SaveChoices()

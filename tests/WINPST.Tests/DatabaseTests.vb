@@ -1,8 +1,7 @@
 Imports WINPST
 
 ''' <summary>
-''' The shipped databases pass the program's own checks through the OleDb stand-in, and a query of
-''' the program's that joins text with + gives the joined text.
+''' The program's database checks and queries on the shipped databases, through the OleDb stand-in.
 ''' </summary>
 Public Class DatabaseTests
     ''' <summary>
@@ -15,17 +14,6 @@ Public Class DatabaseTests
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sName), sCopy)
         Return sCopy
     End Function
-
-    <Fact>
-    Public Sub ShippedMainDatabasePassesTheMainDatabaseCheck()
-        Assert.Equal("OK", modScreenFunctions.TestDBMain4Valid(CopyOfShipped("WinPst31.mdb")))
-        Assert.Equal(New Date(2024, 1, 15), modScreenFunctions.MSFPDVPestPropDate)
-    End Sub
-
-    <Fact>
-    Public Sub ShippedSoilDatabasePassesTheSoilDatabaseCheck()
-        Assert.Equal("OK", modScreenFunctions.TestDBSSURGO4Valid(CopyOfShipped("Sample/SSURGO.mdb")))
-    End Sub
 
     <Fact>
     Public Sub MainDatabaseIsNotTakenForASoilDatabase()

@@ -73,6 +73,26 @@ Public Class ReportsDialogTests
     End Sub
 
     <Fact>
+    Public Sub CancelLeavesTheChoicesOfTheLastOK()
+        frmMDI.xxRptOptions.Clear()
+        frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "Pesticides"})
+        frmMDI.xxRptOptions.CreateXMLFile()
+        Using frm As frmReports = frmReports.GetInstance()
+            frm.mnNotify = New MNMsgNotify
+            AddHandler frm.Shown, Sub() frm.BeginInvoke(New MethodInvoker(Sub()
+                                                                              frm.chkRatings.Checked = True
+                                                                              frm.lstReports.SelectedIndex = 1
+                                                                              frm.btnCancel.PerformClick()
+                                                                          End Sub))
+            frm.ShowDialog()
+        End Using
+        Using frm As frmReports = frmReports.GetInstance()
+            frm.Show()
+            Assert.False(frm.chkRatings.Checked)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ChosenExportsHoldTheInteractionRatings()
         WriteQueue()
         frmMDI.xxRptOptions.Clear()
