@@ -233,8 +233,12 @@ Partial Public Class frmQUE
 #Region "Buttons"
 
     Private Sub btnPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreview.Click
-        Dim frmMain As frmMDI = TryCast(Me.MdiParent, frmMDI)
-        If Not frmMain Is Nothing Then frmMain.mnuReports.PerformClick()
+        Try
+            Dim frmMain As frmMDI = TryCast(Me.MdiParent, frmMDI)
+            If Not frmMain Is Nothing Then frmMain.mnuReports.PerformClick()
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnPreview_Click")
+        End Try
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -258,7 +262,11 @@ Partial Public Class frmQUE
     End Sub
 
     Private Sub btnUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
-        UpdateDatabase()
+        Try
+            UpdateDatabase()
+        Catch ex As Exception
+            WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+btnUpdate_Click")
+        End Try
     End Sub
 
     ''' <summary>
