@@ -33,8 +33,6 @@ Partial Public Class frmQUE
             End If
             dtSoil = dsQUESoils.Tables("Soil_ma")
             dvSoil.Table = dtSoil
-            grdQUESoil.TableStyles.Clear()
-            AddSoilTableStyle(grdQUESoil)
             grdQUESoil.DataSource = dvSoil
 
             ' One entry per survey area; the soil grid shows the area chosen here.

@@ -49,8 +49,9 @@ Partial Public Class frmQUE
             putLogFunctions.WriteToLogFile("E> frmQUE_Load", 1)
             ' The status message below lets waiting mouse moves through, and a screen rebuilt under
             ' the pointer gets them: the grid's MouseMove handlers need the tooltips and the soil
-            ' table style by then.
+            ' table style (with the option colours) by then.
             loadToolTips()
+            LoadOptionSettings()
             frmQueToolTip = New SWF.ToolTip 'Creates a new tooltip
             frmQueToolTip1 = New SWF.ToolTip 'Creates a new tooltip
             frmQueToolTip.Active = True 'Makes the tooltip window active
@@ -70,7 +71,6 @@ Partial Public Class frmQUE
             Else
                 WinPstCommon.StatusBarMessage(Me, mnNotify, MessageTypes.TypeWarning, "Loading Soils data, please wait ...") 'Loading Soils data.
             End If
-            LoadOptionSettings()
             ' Jet 4.0 string for the main database with shared open mode. All four connections are
             ' given this same string before FillSoilGrid runs.
             _sconnect = "Provider=Microsoft.Jet.OLEDB.4.0;Password=""""" _
