@@ -33,6 +33,14 @@ Public Class WINPSTGrid
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the rows of the grid's view after its RowFilter changed. Mono's DataGrid keeps its own
+    ''' row list when the view goes to no rows and back, until its list manager is refreshed.
+    ''' </summary>
+    Public Sub FollowView()
+        If Not DataSource Is Nothing Then CType(BindingContext(DataSource), CurrencyManager).Refresh()
+    End Sub
+
     Public Sub ScrollToRow(ByVal row As Integer)
         If Not DataSource Is Nothing Then
             ' Reuses the grid's own vertical scroll handler, passing the row as the new scroll

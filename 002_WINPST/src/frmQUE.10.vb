@@ -279,6 +279,7 @@ Partial Public Class frmQUE
                 ' object with a RowFilter property. Restoring the base AIFilter here drops any
                 ' Contains text filter before the locate or filter below.
                 grdAIs.DataSource.RowFilter = AIFilter
+                grdAIs.FollowView()
                 'If locating PCCode then Filter grid Else locate first matching record
                 If cboFindAI.Text = "PCCode" Then FilterAIsGrid() Else LocateAIsRow()
             End If
@@ -294,6 +295,7 @@ Partial Public Class frmQUE
                 ' As in the AI case, the base ProductFilter replaces any Contains text filter
                 ' before locating.
                 grdProducts.DataSource.RowFilter = ProductFilter
+                grdProducts.FollowView()
 
                 'If locating EPA Reg No then Filter grid Else locate first matching record
                 If cboFindProducts.Text = "EPA Reg No" Then FilterProductsGrid() Else LocateProductsRow()
@@ -312,6 +314,7 @@ Partial Public Class frmQUE
                 ' SoilPCTFilter must carry its own joining operator (such as a leading AND) for
                 ' the RowFilter expression to parse.
                 grdQUESoil.DataSource.RowFilter = SoilFilter & SoilPCTFilter
+                grdQUESoil.FollowView()
                 'If locating MUSYM then Filter grid Else locate first matching record
                 If cboFindSoils.Text = "MUSYM" Then
                     FilterSoilsGrid()

@@ -213,6 +213,8 @@ Partial Public Class frmQUE
             End If
             dvSavedSoils.RowFilter = sFilter
             dvSavedChems.RowFilter = sFilter
+            grdSavedSoils.FollowView()
+            grdSavedChems.FollowView()
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+SyncronizeScenarioGrids")
         End Try

@@ -66,6 +66,7 @@ Partial Public Class frmQUE
                 dv = dvSavedJobs
                 dv.RowFilter += IIf(dvSavedJobs.RowFilter = "", SavedJobTypeFilter, " AND " & SavedJobTypeFilter)
             End If
+            grdSavedJobs.FollowView()
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+SetSavedJobFilter")
         End Try
@@ -160,11 +161,13 @@ Partial Public Class frmQUE
                         ' AISearch keeps the last applied clause. strSQL is cleared in Finally.
                         AISearch = strSQL
                         grdAIs.DataSource.RowFilter = AIFilter & AISearch
+                        grdAIs.FollowView()
                         grdAIs.ScrollToRow(0)
                     Else
                         ' This clears AIFilter too, so every AI row shows until the text narrows
                         ' the match.
                         grdAIs.DataSource.RowFilter = String.Empty
+                        grdAIs.FollowView()
                         lblFilterMsg.Text = "No filter applied, need more text!"
                     End If
                 Catch ex As Exception
@@ -214,6 +217,7 @@ Partial Public Class frmQUE
             ProductSearch = strSQL
             'set the filter for the product grid 
             grdProducts.DataSource.RowFilter = ProductFilter & ProductSearch
+            grdProducts.FollowView()
             grdProducts.ScrollToRow(0)
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+FilterProductsGrid")
@@ -253,6 +257,7 @@ Partial Public Class frmQUE
             End If
             SoilSearch = strSQL
             grdQUESoil.DataSource.RowFilter = SoilFilter & SoilPCTFilter & SoilSearch
+            grdQUESoil.FollowView()
             grdQUESoil.ScrollToRow(0)
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+FilterSoilsGrid")
@@ -328,6 +333,7 @@ Partial Public Class frmQUE
             ' the search.
             If txtSoilsContains.Text.Trim = "" Then
                 grdQUESoil.DataSource.RowFilter = SoilFilter & SoilPCTFilter
+                grdQUESoil.FollowView()
                 Exit Sub
             End If
             ' Begins With on component name moves the cursor to the first match and keeps the full
@@ -361,6 +367,7 @@ Partial Public Class frmQUE
             ' Blank text restores ProductFilter alone.
             If txtProductsContains.Text.Trim = "" Then
                 grdProducts.DataSource.RowFilter = ProductFilter
+                grdProducts.FollowView()
                 Exit Sub
             End If
             ' Begins With on product name locates a row. Begins With on EPA Reg No filters by
@@ -379,6 +386,7 @@ Partial Public Class frmQUE
         Try
             If txtAIsContains.Text.Trim = "" Then
                 grdAIs.DataSource.RowFilter = AIFilter
+                grdAIs.FollowView()
             Else
                 ' Begins With on Name locates a row. Every other combination filters the grid.
                 If rdoAIBeginsWith.Checked And cboFindAI.Text = "Name" Then
@@ -410,6 +418,7 @@ Partial Public Class frmQUE
             txtAIsContains.Text = ""
             'don't let previous search filter the new grid source
             grdAIs.DataSource.RowFilter = AIFilter
+            grdAIs.FollowView()
             grdAIs.Refresh()
             grdAIs.ScrollToRow(0)
             ' Alternate names are searched only by name, so the option is unchecked and locked for
@@ -428,6 +437,7 @@ Partial Public Class frmQUE
         Try
             If txtSoilsContains.Text.Trim = "" Then
                 grdQUESoil.DataSource.RowFilter = SoilFilter & SoilPCTFilter
+                grdQUESoil.FollowView()
             Else
                 ' When called from TextChanged, Begins With is always checked here, so only the
                 ' locate branch runs from that path.

@@ -95,6 +95,7 @@ Partial Public Class frmQUE
             ' The two filter strings are joined with nothing between them, so SoilPCTFilter must
             ' be empty or start with its own connector for the result to be a valid expression.
             grdQUESoil.DataSource.RowFilter = Me.SoilFilter & Me.SoilPCTFilter
+            grdQUESoil.FollowView()
             grdQUESoil.Refresh()
             grdQUESoil.ScrollToRow(0)
         Catch ex As Exception
@@ -109,6 +110,7 @@ Partial Public Class frmQUE
             txtProductsContains.Text = ""
             ' Typed "contains" text is dropped, and the grid returns to the base ProductFilter.
             Me.grdProducts.DataSource.RowFilter = Me.ProductFilter
+            Me.grdProducts.FollowView()
             Me.grdProducts.Refresh()
             Me.grdProducts.ScrollToRow(0)
 

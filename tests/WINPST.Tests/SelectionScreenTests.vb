@@ -153,6 +153,16 @@ Public Class SelectionScreenTests
         Dim drDemo As DataRow = frm.dtProducts.Select("Prod_Name = 'Demo-Phos 8E'")(0)
         Assert.Equal({"Banded", "Foliar"}, {drDemo("App_Area"), drDemo("APP_METH")})
     End Sub
+
+    <Fact>
+    Public Sub SoilSearchMatchingNothingAndClearedShowsEverySoilAgain()
+        prg.ShowTab(frm.tabSoils)
+        frm.rdoSoilContains.Checked = True
+        frm.txtSoilsContains.Text = "zz"
+        Assert.Equal(0, frm.grdQUESoil.VisibleRowCount)
+        frm.txtSoilsContains.Text = ""
+        Assert.Equal(7, frm.grdQUESoil.VisibleRowCount)
+    End Sub
 End Class
 
 ''' <summary>The rating rules the queue rests on, each on both sides of a threshold.</summary>
