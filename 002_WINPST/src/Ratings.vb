@@ -279,7 +279,7 @@ Module Ratings
                 End If
             End If
             ' If any input is -99999 or 0 don't rate.
-            If PSRPSOIL_HL = -99999 Or PSRPKOC = -99999 Or PSRPSOL = -9999 Or PSRPSOIL_HL = 0 Or PSRPKOC = 0 Or PSRPSOL = 0 Then
+            If PSRPSOIL_HL = -99999 Or PSRPKOC = -99999 Or PSRPSOL = -99999 Or PSRPSOIL_HL = 0 Or PSRPKOC = 0 Or PSRPSOL = 0 Then
                 psrpAns = Space(12)
                 Exit Try
             End If
@@ -395,7 +395,7 @@ Module Ratings
 
         Try
             ' If any input is -99999 or 0 don't rate.
-            If PARPSOIL_HL = -99999 Or PARPKOC = -99999 Or PARPSOL = -9999 Or PARPSOIL_HL = 0 Or PARPKOC = 0 Or PARPSOL = 0 Then
+            If PARPSOIL_HL = -99999 Or PARPKOC = -99999 Or PARPSOL = -99999 Or PARPSOIL_HL = 0 Or PARPKOC = 0 Or PARPSOL = 0 Then
                 parpAns = Space(12)
                 Exit Try
             End If
@@ -1774,8 +1774,8 @@ Module Ratings
             textrating = textrating.Trim()
             pos = InStr(UCase(textrating), "(UNADJUSTED)", CompareMethod.Binary)
             If pos > 0 Then
-                ' Skips the marker and the one character after it.
-                conds = LTrim(RTrim(textrating.Substring(pos + Len("(UNADJUSTED)") + 1)))
+                ' Skips the marker (pos is 1-based); LTrim drops the separator after it.
+                conds = LTrim(RTrim(textrating.Substring(pos - 1 + Len("(UNADJUSTED)"))))
             ElseIf textrating.ToUpper().StartsWith("HIGH") Then
                 If textrating.Length > 4 Then
                     ' Skips the word and one separator character. "HIGH  (Banded: -1)" yields "

@@ -180,4 +180,10 @@ Public Class RatingRuleTests
     Public Sub HumanToxicityRatingFallsAtTenPpb(ByVal dPpb As Double, ByVal sRating As String)
         Assert.StartsWith(sRating, Ratings.human_rating(dPpb))
     End Sub
+
+    <Fact>
+    Public Sub RunoffIsNotRatedForAMissingSolubility()
+        Assert.Equal(Space(12), Ratings.PSRP(50, 200, -99999, "Broadcast", "", ""))
+        Assert.Equal(Space(12), Ratings.PARP(50, 2000, -99999, "Broadcast", "", ""))
+    End Sub
 End Class
