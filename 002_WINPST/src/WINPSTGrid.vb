@@ -90,7 +90,7 @@ Public Class WINPSTGrid
                         If findLen <= Len(thisString) Then
                             thisString = thisString.Substring(0, findLen)
                         Else
-                            Exit Function
+                            Continue For
                         End If
                         pos = String.Compare(thisString, 0, sFind, 0, sFind.Length, True)
                         If pos = 0 Then
