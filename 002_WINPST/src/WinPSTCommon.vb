@@ -95,9 +95,13 @@ Module WinPstCommon
                 End If
             End If
 
-            ' A key that is absent yields Nothing without raising, so the flag has no effect on
-            ' it. Callers must test the result for Nothing or empty.
+            ' A key that is absent yields Nothing, which raises only when the flag is set. With
+            ' the flag clear, callers must test the result for Nothing or empty.
             strValue = configurationAppSettings.Get(KeyName)
+            If ThrowExceptionIfMissing AndAlso strValue Is Nothing Then
+                strValue = String.Empty
+                Throw New ApplicationException("Key not found:" & KeyName)
+            End If
 
             Return strValue
 
