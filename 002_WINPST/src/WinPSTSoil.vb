@@ -700,6 +700,7 @@ Public Class WinPstSoil
                                 End If
                                 nCntrstWaterTableMonth = nCntrstWaterTableMonth + 1
                             Loop
+                            If Not rstWTM.IsClosed Then rstWTM.Close()
 
                             ' These are runs of consecutive wet months. For run k, abvmoist(k) is
                             ' the first month, belmoist(k) the last, mult(k) the length, vntrng(k)
@@ -1318,7 +1319,7 @@ Public Class WinPstSoil
             Loop While rstSoiljlist.Read()
             If Not rstSoiljlist.IsClosed Then rstSoiljlist.Close()
             If cmd1.Connection.State = ConnectionState.Open Then cmd1.Connection.Close()
-            If cmd2.Connection.State = ConnectionState.Open Then cmd2.Connection.Close()
+            If cmd2 IsNot Nothing AndAlso cmd2.Connection.State = ConnectionState.Open Then cmd2.Connection.Close()
             If Not frmP Is Nothing Then frmP.Dispose()
             ' All rows gathered into rstWinPst.Tables(0) are written to the application database
             ' in one pass after the loop.
@@ -1331,6 +1332,7 @@ Public Class WinPstSoil
         Catch emsg As Exception
             putLogFunctions.WriteToErrorLogFile(emsg.Message, emsg, Me.ToString & "+WinPst_Create_Data")
             MsgBox(emsg.Message, vbCritical, emsg.StackTrace)
+            Return emsg.Message
         Finally
             If Not frmP Is Nothing Then frmP.Dispose()
         End Try
@@ -1529,10 +1531,10 @@ Public Class WinPstSoil
         Try
             ' Only a value whose runtime type is Double is written; DBNull and every other type,
             ' Integer included, become NULL. Each call appends one value and a comma, which keeps
-            ' the value list aligned with the columns. The number is turned to text with the
-            ' current culture's decimal separator.
+            ' the value list aligned with the columns. The number is turned to text with a
+            ' period as the decimal separator, whatever the current culture.
             If oObj.GetType.Name = "Double" Then
-                sbString.Append(CDec(oObj) & ", ")
+                sbString.Append(CDec(oObj).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", ")
             Else
                 sbString.Append("NULL, ")
             End If
