@@ -36,7 +36,7 @@ Public Class clsAIsCollection
 		'invokes error dialog if exception
 		Try
 			Dim mySerializer As New System.Xml.Serialization.XmlSerializer(c)
-			Dim myStream As _
+			Using myStream As _
 			 New System.IO.FileStream(Application.StartupPath & "\Pesticides.xml", System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
 			mySerializer.Serialize(myStream, Me)
 			Dim myDataSet As New DataSet("Pesticides")
@@ -45,7 +45,7 @@ Public Class clsAIsCollection
 			myStream.Position = 0
 			myDataSet.ReadXml(myStream)
 
-			myStream.Close()
+			End Using
 		Catch ex As Exception
 			' Shows the inner exception when there is one, because XmlSerializer wraps the
 			' real cause.

@@ -212,14 +212,14 @@ Public Class clsInteractionsCollection
 		theType = Me.GetType()
 
 		Dim mySerializer As New System.Xml.Serialization.XmlSerializer(theType)
-		Dim myStream As _
+		Using myStream As _
 				 New System.IO.FileStream(Application.StartupPath & "\Interactions.xml", System.IO.FileMode.Create, System.IO.FileAccess.ReadWrite)
 		mySerializer.Serialize(myStream, Me)
 		Dim myDataSet As New DataSet("Ratings")
 		myStream.Position = 0
 		myDataSet.ReadXml(myStream)
 
-		myStream.Close()
+		End Using
 	End Sub
 
 	''' <summary>
