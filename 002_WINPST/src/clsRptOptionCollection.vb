@@ -57,6 +57,7 @@ Public Class clsRptOptionCollection
             ' FileMode.Create overwrites any earlier file. ReadWrite is needed because the same
             ' stream is read back right after writing.
             fs = New FileStream(Application.StartupPath & filename, FileMode.Create, FileAccess.ReadWrite)
+            Try
 
             ' Write public properties of the object providing  the 
             ' values assigned to each property.
@@ -74,7 +75,9 @@ Public Class clsRptOptionCollection
             fs.Position = 0
             dsMyOptions.ReadXml(fs)
 
-            fs.Close()
+            Finally
+                fs.Close()
+            End Try
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
         Catch ex As Exception
@@ -94,6 +97,7 @@ Public Class clsRptOptionCollection
         Dim objRptOptions As clsRptOptionCollection = Me
         Dim t As Type = objRptOptions.GetType
         Dim obRptOption As clsRptOption
+        Dim fs As FileStream = Nothing
         Try
             Dim X As New XmlSerializer(t)
 
@@ -103,7 +107,7 @@ Public Class clsRptOptionCollection
             Const filename As String = "\RptOptions.xml"
             ' A missing file raises FileNotFoundException, which goes to the message box and
             ' leaves the collection unchanged.
-            Dim fs As FileStream = New FileStream(Application.StartupPath & filename, FileMode.Open, FileAccess.Read)
+            fs = New FileStream(Application.StartupPath & filename, FileMode.Open, FileAccess.Read)
             X.Deserialize(fs)
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
             '
@@ -162,6 +166,8 @@ Public Class clsRptOptionCollection
                 MessageBox.Show(ex.ToString)
             End If
 
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 End Class
