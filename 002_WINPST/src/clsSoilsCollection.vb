@@ -50,6 +50,7 @@ Public Class clsSoilsCollection
             ' Overwrites any existing file. ReadWrite is needed because the stream is rewound and
             ' read back below.
             fs = New FileStream(Application.StartupPath & filename, FileMode.Create, FileAccess.ReadWrite)
+            Try
 
             ' Write public properties of the object providing  the 
             ' values assigned to each property.
@@ -65,7 +66,9 @@ Public Class clsSoilsCollection
             fs.Position = 0
             dsMySoils.ReadXml(fs)
 
-            fs.Close()
+            Finally
+                fs.Close()
+            End Try
             ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 
         Catch ex As Exception
