@@ -64,7 +64,10 @@ Partial Public Class dfrmOptions
         Try
             ' This counts the rows that pass the view's current RowFilter.
             iFilterCount = WinPstCommon.SafeIntegerValue(dsCachedData.Tables(0).Compute("Count(Selected)", dsCachedData.Tables(0).DefaultView.RowFilter))
-            ' This counts selected rows across the whole table, since sSelectFilter is empty. The
+            If dsCachedData.Tables(0).DefaultView.RowFilter <> "" Then
+                sSelectFilter = "(" & dsCachedData.Tables(0).DefaultView.RowFilter & ") AND "
+            End If
+            ' This counts selected rows that pass the view's current RowFilter. The
             ' header box is ticked only when the two counts match and are non-zero. For example, 4
             ' filtered and 4 selected gives True, while 0 and 0 gives False.
             iSelectCount = WinPstCommon.SafeIntegerValue(dsCachedData.Tables(0).Compute("Count(Selected)", sSelectFilter & " Selected=true "))
