@@ -298,6 +298,8 @@ Public Class frmBrowse
             oDa.Fill(dsFish, "Fish")
 
         Catch ex As Exception
+            If dsHum IsNot Nothing AndAlso dsHum.Tables("Human") Is Nothing Then dsHum = Nothing
+            If dsFish IsNot Nothing AndAlso dsFish.Tables("Fish") Is Nothing Then dsFish = Nothing
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+loadData")
         Finally
             OleDbConnection1.Close()
@@ -327,7 +329,7 @@ Public Class frmBrowse
             sonQ = sq & " ASC"
             ' Quotes are doubled so the value stays inside the filter literal. For example,
             ' O'Brien becomes O''Brien.
-            Dim sFind As String = txtContains.Text.ToString().Trim().Replace("'", "''")
+            Dim sFind As String = EscapeLikeValue(txtContains.Text.ToString().Trim()).Replace("'", "''")
             If rdoBeginsWith.Checked Then
                 grpFilterAI.Text = "Locate records where"
                 ' For example, "ato" gives CHEMICAL LIKE 'ato*'.
@@ -387,6 +389,24 @@ Public Class frmBrowse
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+showGridView")
         End Try
     End Sub
+    ''' <summary>
+    ''' Makes *, %, [ and ] inside the text literal for a LIKE filter. A * or % at either end stays
+    ''' a wildcard, as the filter allows them there.
+    ''' </summary>
+    Private Function EscapeLikeValue(ByVal s As String) As String
+        Dim sCore As String = s.Trim("*"c, "%"c)
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In sCore
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return If(sCore = "", s, s.Replace(sCore, sb.ToString()))
+    End Function
+
     Private Sub doColumnWidths()
         Try
 

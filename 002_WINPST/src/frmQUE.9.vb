@@ -114,12 +114,12 @@ Partial Public Class frmQUE
                         Case "Name"
                             ' Name searches always use a contains match. Begins With applies only
                             ' to PCCode.
-                            strSQL = cboFindAI.Text & " LIKE '%" & txtAIsContains.Text.ToString.Replace("'", "''") & "%'"
+                            strSQL = cboFindAI.Text & " LIKE '%" & CleanSearchString(txtAIsContains.Text) & "%'"
                         Case "PCCode"
                             If rdoAIBeginsWith.Checked Then
-                                strSQL = cboFindAI.Text & " LIKE '" & txtAIsContains.Text.ToString.Replace("'", "''") & "%'"
+                                strSQL = cboFindAI.Text & " LIKE '" & CleanSearchString(txtAIsContains.Text) & "%'"
                             Else
-                                strSQL = cboFindAI.Text & " LIKE '%" & txtAIsContains.Text.ToString.Replace("'", "''") & "%'"
+                                strSQL = cboFindAI.Text & " LIKE '%" & CleanSearchString(txtAIsContains.Text) & "%'"
                             End If
                     End Select
                     ' The AND is added only when both parts are non-empty, because AIFilter and
@@ -130,7 +130,7 @@ Partial Public Class frmQUE
                     putLogFunctions.WriteToLogFile("D> frmQUE FilterAIsGrid strSQL: " & strSQL.ToString, 2)
 
                     If chkSearchAltNames.Checked Then
-                        strChildSQL = " PC_NAME LIKE '%" & txtAIsContains.Text.ToString.Replace("'", "''") & "%'"
+                        strChildSQL = " PC_NAME LIKE '%" & CleanSearchString(txtAIsContains.Text) & "%'"
                         Dim foundRows() As DataRow
                         foundRows = dtAIAltName.Select(strChildSQL)
                         Dim cntr As Integer = foundRows.GetLength(0)

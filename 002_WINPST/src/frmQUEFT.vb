@@ -157,10 +157,12 @@ Partial Public Class frmQUE
 
         Try
 
-            ' Brackets make '%' a literal character in a DataView LIKE pattern. Doubling the quote
-            ' keeps it inside the quoted filter literal. For example, 50% o'clock becomes 50[%]
-            ' o''clock.
+            ' Brackets make '[', '%' and a '*' inside the text literal characters in a DataView
+            ' LIKE pattern; a '*' at either end stays a wildcard. Doubling the quote keeps it
+            ' inside the quoted filter literal. For example, 50% o'clock becomes 50[%] o''clock.
+            sStr = sStr.Replace("[", "[[]")
             sStr = sStr.Replace("%", "[%]")
+            If sStr.Trim("*"c) <> "" Then sStr = sStr.Replace(sStr.Trim("*"c), sStr.Trim("*"c).Replace("*", "[*]"))
             sStr = sStr.Replace("'", "''")
 
             CleanSearchString = sStr

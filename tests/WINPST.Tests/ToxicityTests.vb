@@ -17,6 +17,8 @@ Public Class ToxicityTests
             Assert.Equal({"Samplazine", "Mockachlor", "Exampleron", "Demophos", "Placebomate"}, Shown())
             frm.txtContains.Text = "demo"
             Assert.Equal({"Demophos"}, Shown())
+            frm.txtContains.Text = "de*m"
+            Assert.Empty(Shown())
             frm.rdoHuman.Checked = True
             frm.rdoContains.Checked = True
             frm.txtContains.Text = "o"
