@@ -646,6 +646,7 @@ Public Class frmConvertDatabase
                                     putLogFunctions.WriteToLogFile("D> Key value: " & c, 2)
                                     resources(n).rscomponentValue = c
                                 Next
+                                regSubAuto.Close()
                             End If
                             Exit For
                         End If
@@ -661,6 +662,8 @@ Public Class frmConvertDatabase
             ' Returned whether or not any key matched.
             Return "OK"
         Catch ex As Exception
+            If Not regSubAuto Is Nothing Then regSubAuto.Close()
+            If Not reg Is Nothing Then reg.Close()
             Return ex.ToString
         End Try
     End Function
