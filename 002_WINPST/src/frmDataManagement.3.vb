@@ -510,6 +510,7 @@ Partial Public Class frmDataManagement
             sgblstssaid = sLoadsgblstssaid
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, ToString() & "+SaveSurveyAreas")
+            Throw
         Finally
         End Try
 
@@ -519,8 +520,8 @@ Partial Public Class frmDataManagement
 
     ''' <summary>
     ''' Runs a single statement and returns its first value as Int16. Returns 0 when the statement
-    ''' yields no value (as an UPDATE does) or when it fails, because the error is only logged. The
-    ''' connection is closed on every exit.
+    ''' yields no value (as an UPDATE does). A failure is logged and raised again. The connection is
+    ''' closed on every exit.
     ''' </summary>
     Public Function RunScalar(ByVal strSQL As String, ByRef cnnRunScalar As OleDbConnection) As Int16
         Dim cmdRunScalar As OleDbCommand
@@ -534,6 +535,7 @@ Partial Public Class frmDataManagement
 
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, ToString() & "+RunScalar")
+            Throw
         Finally
             If cnnRunScalar.State = ConnectionState.Open Then cnnRunScalar.Close()
         End Try
