@@ -1749,13 +1749,13 @@ Public Class WinPstSoil
                             ' With several SoilLoadedDB rows for the area, the last one read
                             ' decides.
                             Do While rstSSAFromSoilLoadedDB.Read
-                                sPriorSAUseCatalog = SafeNullString(rstSSAFromSoilLoadedDB.GetString(1))
-                                sPriorSAVersion = SafeNullString(rstSSAFromSoilLoadedDB.GetString(2))
-                                sPriorSAVerest = SafeNullString(rstSSAFromSoilLoadedDB.GetString(3))
-                                sPriorSourceName = SafeNullString(rstSSAFromSoilLoadedDB.GetString(4))
-                                sPriorSourceDate = SafeNullString(rstSSAFromSoilLoadedDB.GetString(5))
-                                sPriorSourceSize = SafeNullString(rstSSAFromSoilLoadedDB.GetString(6))
-                                sPriorSourcePath = SafeNullString(rstSSAFromSoilLoadedDB.GetString(7))
+                                sPriorSAUseCatalog = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(1))
+                                sPriorSAVersion = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(2))
+                                sPriorSAVerest = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(3))
+                                sPriorSourceName = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(4))
+                                sPriorSourceDate = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(5))
+                                sPriorSourceSize = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(6))
+                                sPriorSourcePath = SafeNullString(rstSSAFromSoilLoadedDB.GetValue(7))
                                 putLogFunctions.WriteToLogFile("D> SSURGO chk4SameDBFile chkSoilLoaded sPriorSAUseCatalog=" & sPriorSAUseCatalog.ToString & _
                                         " sPriorSAVersion=" & sPriorSAVersion.ToString & " sPriorSAVerest=" & sPriorSAVerest.ToString & _
                                         " sPriorSourceName=" & sPriorSourceName.ToString & _

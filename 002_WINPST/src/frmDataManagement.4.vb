@@ -40,9 +40,9 @@ Partial Public Class frmDataManagement
                 sToFile = Application.StartupPath & "\WinPst31.mdb"
             End If
             ' A path not ending in ".mdb" is treated as a folder, e.g. "D:\Data" becomes
-            ' "D:\Data\WinPst31.mdb". The test is case-sensitive, so "X.MDB" also gets
-            ' "\WinPst31.mdb" appended.
-            If sToFile.EndsWith(".mdb") = False Then
+            ' "D:\Data\WinPst31.mdb". The test ignores case, so "X.MDB" is kept as a file
+            ' name.
+            If sToFile.ToLower.EndsWith(".mdb") = False Then
                 If sToFile.EndsWith("\") = True Then
                     sToFile = sToFile & "WinPst31.mdb"
                 Else
@@ -161,12 +161,12 @@ Partial Public Class frmDataManagement
             ' error.
             If sError <> "OK" Then
                 If sError.StartsWith("Not") = False Then
-                    sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(cboDBMain.Text) _
-                            & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(cboDBMain.Text)
+                    sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(DataBaseFileDialog.FileName) _
+                            & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(DataBaseFileDialog.FileName)
                     dlgResult = MDMsgBox(sMsg, "WinPst Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
                 Else
-                    sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(cboDBMain.Text) _
-                          & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(cboDBMain.Text)
+                    sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(DataBaseFileDialog.FileName) _
+                          & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(DataBaseFileDialog.FileName)
                     dlgResult = MDMsgBox(sMsg, "WinPst Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
                 End If
                 ' A failed pick disables the commit button, so an invalid file cannot be
@@ -287,6 +287,7 @@ Partial Public Class frmDataManagement
 
             If DataBaseFileDialog.ShowDialog() = DialogResult.OK Then
                 Dim sEarlierSSURGODBPath As String = sLoadSSURGODBPath
+                Dim sEarlierMainDBPath As String = sLoadMainDBPath
                 If bLoadUseSSURGODB = True Then
                     sLoadSSURGODBPath = DataBaseFileDialog.FileName
                     Me.cboSSURGOCached.Text = sLoadSSURGODBPath.ToString
@@ -296,26 +297,28 @@ Partial Public Class frmDataManagement
                     Me.txtssurgopath.Text = sLoadMainDBPath.ToString()
                 End If
 
-                ' Validation always runs on sLoadSSURGODBPath, even when the main path was picked
-                ' above.
-                sError = modScreenFunctions.TestDBSSURGO4Valid(sLoadSSURGODBPath)
+                ' Validation runs on the path that was picked above.
+                sError = If(bLoadUseSSURGODB = True, modScreenFunctions.TestDBSSURGO4Valid(sLoadSSURGODBPath), modScreenFunctions.TestDBMain4Valid(sLoadMainDBPath, False))
                 If sError <> "OK" Then
                     ' A result starting with "Template" is reported under its own title. Like any
-                    ' non-"OK" result, it leaves the list unrefreshed and the earlier soil database
-                    ' in place.
+                    ' non-"OK" result, it leaves the list unrefreshed and the earlier database in
+                    ' place.
                     If sError.StartsWith("Template") = True Then
-                        sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(sLoadSSURGODBPath) _
-                                & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(sLoadSSURGODBPath)
+                        sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(DataBaseFileDialog.FileName) _
+                                & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(DataBaseFileDialog.FileName)
                         dlgResult = MDMsgBox(sMsg, "SSURGO Database Template", MDMsgBoxStyleEnum.Msg, "Databases\SSURGO_Database.htm", "", False)
                     Else
-                        sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(sLoadSSURGODBPath) _
-                                & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(sLoadSSURGODBPath)
+                        sMsg = sError & vbCr & vbLf & vbCr & vbLf & "Location: " & vbCr & vbLf & System.IO.Path.GetDirectoryName(DataBaseFileDialog.FileName) _
+                                & vbCr & vbLf & "File: " & vbCr & vbLf & System.IO.Path.GetFileName(DataBaseFileDialog.FileName)
                         dlgResult = MDMsgBox(sMsg, "SSURGO Database Error", MDMsgBoxStyleEnum.Msg, "Databases\SSURGO_Database.htm", "", False)
                     End If
                     If bLoadUseSSURGODB = True Then
                         sLoadSSURGODBPath = sEarlierSSURGODBPath
                         Me.cboSSURGOCached.Text = sEarlierSSURGODBPath
                         Me.txtssurgopath.Text = sEarlierSSURGODBPath
+                    Else
+                        sLoadMainDBPath = sEarlierMainDBPath
+                        Me.txtssurgopath.Text = sEarlierMainDBPath
                     End If
 
                 Else
@@ -376,7 +379,7 @@ Partial Public Class frmDataManagement
         Dim sSSURGODBPath, sdbfsa, dbstate, dbVersion, dbVersionEst, dbSource, dbSourceDate, dbFilesize, dbSourcePath, dbFltrDt As String
         Dim sausecatalog, sausecatalogversion, sausecatalogversionestablished As String
         Dim strSplit As String()
-        Dim dbReader As OleDbDataReader
+        Dim dbReader As OleDbDataReader = Nothing
         Dim dbRow As DataRow
 
         Try
@@ -417,18 +420,18 @@ Partial Public Class frmDataManagement
 
             dbReader = dbCmd.ExecuteReader()
             While dbReader.Read()
-                sVar = SafeNullString(dbReader.GetString(0))
-                sssaId = SafeNullString(dbReader.GetString(1))
+                sVar = SafeNullString(dbReader.GetValue(0))
+                sssaId = SafeNullString(dbReader.GetValue(1))
                 ' The area symbol is state followed by ssaid, matched against list column 6.
                 sareasymbol = sVar & sssaId
                 blnSurveyArea = False
-                sausecatalog = SafeNullString(dbReader.GetString(2))
-                dbVersion = SafeNullString(dbReader.GetString(3))
-                dbVersionEst = SafeNullString(dbReader.GetString(4))
-                dbSource = SafeNullString(dbReader.GetString(5))
-                dbSourceDate = SafeNullString(dbReader.GetString(6))
-                dbFilesize = SafeNullString(dbReader.GetString(7))
-                dbSourcePath = SafeNullString(dbReader.GetString(8))
+                sausecatalog = SafeNullString(dbReader.GetValue(2))
+                dbVersion = SafeNullString(dbReader.GetValue(3))
+                dbVersionEst = SafeNullString(dbReader.GetValue(4))
+                dbSource = SafeNullString(dbReader.GetValue(5))
+                dbSourceDate = SafeNullString(dbReader.GetValue(6))
+                dbFilesize = SafeNullString(dbReader.GetValue(7))
+                dbSourcePath = SafeNullString(dbReader.GetValue(8))
                 If saDC Is Nothing Then
                     ' Without a catalog, a row counts as loaded when file-info parts 0, 1 and 2
                     ' equal sourcename, sourcesize and sourcedate.
@@ -464,8 +467,8 @@ Partial Public Class frmDataManagement
                         If sareasymbol = dbItem.SubItems(6).Text.ToString().Trim Then
                             dbItem.SubItems(2).Text = SafeIntegerValue(dbReader.GetInt32(10))
                             dbItem.SubItems(3).Text = "Y"
-                            dbItem.SubItems(4).Text = SafeNullString(dbReader.GetString(3))
-                            dbItem.SubItems(5).Text = SafeNullString(dbReader.GetString(4))
+                            dbItem.SubItems(4).Text = SafeNullString(dbReader.GetValue(3))
+                            dbItem.SubItems(5).Text = SafeNullString(dbReader.GetValue(4))
 
                             CNTLoaded = CNTLoaded + 1
                         End If
@@ -500,6 +503,9 @@ Partial Public Class frmDataManagement
             txtDBNbrSelected.Text = lvSurveyAreas.CheckedItems.Count.ToString
 
         Catch Excep As Exception
+            If dbReader IsNot Nothing AndAlso dbReader.IsClosed = False Then
+                dbReader.Close()
+            End If
             putLogFunctions.WriteToErrorLogFile(Excep.Message, Excep, Me.ToString & "+getSoilLoadedCount")
         End Try
 
@@ -539,9 +545,9 @@ Partial Public Class frmDataManagement
 
             lvSurveyAreas.Items.Clear()
             Dim saDC As New WinPstSoil()
-            ' The list is filled only when the soil file exists, even in default mode, where the
-            ' query runs on OleDbConnection1 instead.
-            If File.Exists(sLoadSSURGODBPath.ToString()) = True Then
+            ' In SSURGO mode the list is filled only when the soil file exists; in default mode
+            ' the query runs on OleDbConnection1 instead.
+            If bLoadUseSSURGODB = False OrElse File.Exists(sLoadSSURGODBPath.ToString()) = True Then
                 saDC.DBPath = sLoadSSURGODBPath.ToString()
 
                 If bLoadUseSSURGODB = True Then

@@ -172,9 +172,9 @@ Public Class frmMDI
             ElseIf sgblMainDBPath.EndsWith(vbCrLf) Then
                 sgblMainDBPath = sgblMainDBPath.Remove(sgblMainDBPath.Length - 2, 2)
             End If
-            ' Any value that does not end in lowercase .mdb is taken as a folder and WinPst31.mdb
-            ' is appended, e.g. C:\Data becomes C:\Data\WinPst31.mdb.
-            If sgblMainDBPath.EndsWith(".mdb") = False Then
+            ' Any value that does not end in .mdb, in any case, is taken as a folder and
+            ' WinPst31.mdb is appended, e.g. C:\Data becomes C:\Data\WinPst31.mdb.
+            If sgblMainDBPath.ToLower.EndsWith(".mdb") = False Then
                 sgblMainDBPath = SafeBSlashPathEndString(sgblMainDBPath) & "WinPst31.mdb"
             End If
 
@@ -210,7 +210,7 @@ Public Class frmMDI
                 End If
                 ' Same rule as the main path: a value not ending in .mdb is a folder, and
                 ' SSURGO.mdb is added.
-                If sgblSSURGODBPath.EndsWith(".mdb") = False Then
+                If sgblSSURGODBPath.ToLower.EndsWith(".mdb") = False Then
                     sgblSSURGODBPath = SafeBSlashPathEndString(sgblSSURGODBPath) & "SSURGO.mdb"
                 End If
 

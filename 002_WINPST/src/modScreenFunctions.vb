@@ -2047,9 +2047,9 @@ Module modScreenFunctions
             WriteToLogFile(sDMsg, 2)
             dr = cmd.ExecuteReader
             While dr.Read
-                sSName = SafeNullString(dr.GetString(0))
-                sSPath = SafeNullString(dr.GetString(1))
-                sDate = SafeNullString(dr.GetString(2))
+                sSName = SafeNullString(dr.GetValue(0))
+                sSPath = SafeNullString(dr.GetValue(1))
+                sDate = SafeNullString(dr.GetValue(2))
                 sDMsg = "D> modScreenFunctions GetCachedSSURGODBs sSName=" + sSName.ToString + " sSPath=" + sSPath.ToString + " sDate=" + sDate.ToString
                 WriteToLogFile(sDMsg, 2)
                 'One row for each database file
