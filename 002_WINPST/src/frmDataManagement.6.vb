@@ -75,9 +75,9 @@ Partial Public Class frmDataManagement
         Try
 
             With dsCachedData.Tables(0)
-                ' Visible rows are counted under the view's filter, but selected rows are counted
-                ' over the whole table.
+                ' Visible rows and selected visible rows are both counted under the view's filter.
                 iTotalSelectable = WinPstCommon.SafeIntegerValue(.Compute("Count(Selected)", .DefaultView.RowFilter))
+                If .DefaultView.RowFilter <> "" Then sTempString = "(" & .DefaultView.RowFilter & ") AND "
                 iTotalSelected = WinPstCommon.SafeIntegerValue(.Compute("Count(Selected)", sTempString & " Selected=true "))
             End With
 
