@@ -79,7 +79,7 @@ Public Class frmHelpAbout
         ' changed.
         If assemblyAttributeContainer.Name.Length > 0 Then
             ' Set the form's Title format
-            If assemblyAttributeContainer.Product.Length > 0 Then
+            If Not String.IsNullOrEmpty(assemblyAttributeContainer.Product) Then
                 ' The Product attribute is preferred for the title bar, with the assembly name as
                 ' the fallback.
                 Me.TitleBarText = "About " & assemblyAttributeContainer.Product
@@ -87,7 +87,7 @@ Public Class frmHelpAbout
                 Me.TitleBarText = "About " & assemblyAttributeContainer.Name
             End If
 
-            If assemblyAttributeContainer.Title.Length > 0 Then
+            If Not String.IsNullOrEmpty(assemblyAttributeContainer.Title) Then
                 ' The Title attribute is preferred for the large label, with the assembly name as
                 ' the fallback.
                 Me.ApplicationInfo = assemblyAttributeContainer.Title
@@ -175,14 +175,16 @@ Public Class frmHelpAbout
     ' The GetHKLMRegistryValue opens the requested Subkey and populates the provided variable.
     Private Function GetHKLMValue(ByVal KeyName As String, ByVal SubKeyRef As String, ByRef KeyVal As String) As Boolean
         Dim rk As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine
-        Dim SubKey As Microsoft.Win32.RegistryKey
+        Dim SubKey As Microsoft.Win32.RegistryKey = Nothing
         Try
             SubKey = rk.OpenSubKey(KeyName)
             ' The value is read as a string. A value that is absent comes back as the default
             ' passed here, not as Nothing.
-            KeyVal = CStr(SubKey.GetValue(SubKeyRef, ControlChars.NullChar))
+            KeyVal = CStr(SubKey.GetValue(SubKeyRef, String.Empty))
         Catch ex As Exception
             Console.WriteLine("GetKeyValue - Error: " & ex.Message.ToString)
+        Finally
+            If SubKey IsNot Nothing Then SubKey.Close()
         End Try
         ' KeyVal must not be Nothing on entry. If the key cannot be opened, the exception is
         ' caught and KeyVal keeps the caller's value. ShowSysInfo passes String.Empty, so the
