@@ -154,6 +154,7 @@ Public Class frmMDI
                 iDialog = MDMsgBox("File: PstUpdTables.xml is missing or invalid.",
                     "Unable To Continue", MDMsgBoxStyleEnum.Msg, "", "", False)
                 Me.Dispose()
+                Exit Sub
             End If
 
             sgblMainDBPath = LoadTextFile(SafeBSlashPathEndString(Application.StartupPath) & "setmaindbpath.txt", True)
