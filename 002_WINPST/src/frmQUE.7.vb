@@ -27,10 +27,12 @@ Partial Public Class frmQUE
         Dim dsOut As New DataSet
         Dim dsT As DataSet
         Const filename As String = "Soils.xml"
+        Dim fs As FileStream = Nothing
+        Dim xmlr As XmlTextReader = Nothing
         Try
             ' The file is looked up next to the executable, not in the working directory.
-            Dim fs As New FileStream(Application.StartupPath & "\" & filename, FileMode.Open)
-            Dim xmlr As New XmlTextReader(fs)
+            fs = New FileStream(Application.StartupPath & "\" & filename, FileMode.Open)
+            xmlr = New XmlTextReader(fs)
             ' No external resources such as DTDs or entities are fetched while the file is read.
             xmlr.XmlResolver = Nothing
             ' Rows loaded by ReadXml stay in the Added state. That is why HasChanges below is true
@@ -40,10 +42,14 @@ Partial Public Class frmQUE
             fs.Close()
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "frmQUE+AddSavedSoils")
+        Finally
+            If xmlr IsNot Nothing Then xmlr.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
         ' HasChanges is false when the file is missing, unreadable or empty, since those failures
         ' are only logged above. In that case nothing is imported.
         If dsOut.HasChanges = False Then
+            frmQUE.m_frmQUE.OleDbConnection3.Close()
         Else
             dsT = New dsJobSoils
             ' Constraints of the typed set are not checked while existing rows are filled and new
@@ -54,6 +60,7 @@ Partial Public Class frmQUE
                 frmQUE.m_frmQUE.adpJobSoils.Fill(dsT)
             Catch ex As Exception
                 putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "frmQUE+AddSavedSoils")
+                frmQUE.m_frmQUE.OleDbConnection3.Close()
                 Throw ex
             End Try
             Try
@@ -354,6 +361,9 @@ Partial Public Class frmQUE
             If excelWb IsNot Nothing Then
                 excelWb.Close()
             End If
+            If excelEngine IsNot Nothing Then
+                excelEngine.Dispose()
+            End If
         End Try
     End Function
     ''' <summary>
@@ -446,6 +456,9 @@ Partial Public Class frmQUE
         Finally
             If excelWb IsNot Nothing Then
                 excelWb.Close()
+            End If
+            If excelEngine IsNot Nothing Then
+                excelEngine.Dispose()
             End If
         End Try
     End Function

@@ -13,6 +13,10 @@ Namespace Syncfusion.XlsIO
 
     Public Class ExcelEngine
         Public ReadOnly Property Excel As New IApplication
+
+        ''' <summary>Holds nothing to release; the workbooks are written by SaveAs.</summary>
+        Public Sub Dispose()
+        End Sub
     End Class
 
     Public Class IApplication
