@@ -219,19 +219,25 @@ Partial Public Class frmQUE
         'Open saved Chemicals in XML file
         If m_frmQUE.OleDbConnection3.State = ConnectionState.Closed Then m_frmQUE.OleDbConnection3.Open()
         Dim dsTemp As New DataSet
+        Dim dsFS As FileStream = Nothing
+        Dim dsXTr As XmlTextReader = Nothing
         Try
-            Dim dsFS As New FileStream(Application.StartupPath & "\Pesticides.xml", FileMode.Open)
-            Dim dsXTr As New XmlTextReader(dsFS)
+            dsFS = New FileStream(Application.StartupPath & "\Pesticides.xml", FileMode.Open)
+            dsXTr = New XmlTextReader(dsFS)
             dsXTr.XmlResolver = Nothing
             dsTemp.ReadXml(dsXTr)
-            dsXTr.Close()
-            dsFS.Close()
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, "frmQUE+AddSavedChems")
+        Finally
+            If dsXTr IsNot Nothing Then dsXTr.Close()
+            If dsFS IsNot Nothing Then dsFS.Close()
         End Try
 
         'Check for Data and Open JobsInt table
-        If Not dsTemp.HasChanges() Then Exit Sub  'Nothing to add
+        If Not dsTemp.HasChanges() Then
+            m_frmQUE.OleDbConnection3.Close()
+            Exit Sub  'Nothing to add
+        End If
 
         Dim dsJC As DataSet = New dsJobChems
         ' Constraints are off so that Fill and adding rows do not throw on typed-dataset
