@@ -610,10 +610,12 @@ Partial Public Class frmSrchCriteria
     Private Function CleanSearchString(ByVal sStr As String) As String
         Try
 
-            ' Wrapping % in brackets makes it a literal in a LIKE pattern rather than a wildcard.
+            ' Wrapping [, % and _ in brackets makes each a literal in a LIKE pattern rather than pattern syntax.
             ' Doubling ' keeps the value inside the string literal, so O'Brien becomes O''Brien.
-            ' Neither replacement creates the other's character, so the order does not matter.
+            ' The [ replacement runs first so that brackets added by the later replacements are not wrapped again.
+            sStr = sStr.Replace("[", "[[]")
             sStr = sStr.Replace("%", "[%]")
+            sStr = sStr.Replace("_", "[_]")
             sStr = sStr.Replace("'", "''")
             Return sStr
         Catch ex As Exception

@@ -7,7 +7,7 @@ Namespace Global.System.Data.OleDb
     ''' <summary>
     ''' The rules: ? becomes @p1, @p2 ... in order; "text" becomes 'text'; + next to a string literal
     ''' or a text column becomes ||; CStr(x) becomes CAST(x AS TEXT); "table IN '&lt;file&gt;.mdb'"
-    ''' becomes the table of that database, attached; [%] in a LIKE pattern matches a literal %;
+    ''' becomes the table of that database, attached; [x] in a LIKE pattern matches a literal x;
     ''' ALTER TABLE ... ALTER COLUMN does nothing.
     ''' </summary>
     Friend Module JetSql
@@ -59,8 +59,8 @@ Namespace Global.System.Data.OleDb
                     End If
                 ElseIf sToken.Equals("LIKE", StringComparison.OrdinalIgnoreCase) Then
                     Dim iPattern As Integer = Neighbour(lstTokens, i, 1)
-                    If iPattern >= 0 AndAlso lstTokens(iPattern).StartsWith("'") AndAlso lstTokens(iPattern).Contains("[%]") Then
-                        lstTokens(iPattern) = lstTokens(iPattern).Replace("\", "\\").Replace("[%]", "\%") & " ESCAPE '\'"
+                    If iPattern >= 0 AndAlso lstTokens(iPattern).StartsWith("'") AndAlso lstTokens(iPattern).Contains("[") Then
+                        lstTokens(iPattern) = Regex.Replace(lstTokens(iPattern).Replace("\", "\\"), "\[(.)\]", Function(m) If("%_".Contains(m.Groups(1).Value), "\", "") & m.Groups(1).Value) & " ESCAPE '\'"
                     End If
                 End If
             Next

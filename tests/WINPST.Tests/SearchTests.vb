@@ -28,6 +28,7 @@ Public Class SearchTests
             Assert.Single(colPopups)
             Assert.Equal({"Ais|AI_NAME|Samplazine", "Chemname|PC_NAME|Samplazine", "Chemname|PC_NAME|Samplazine technical", "Products|PROD_NAME|Samplazine 4L"}, Search("sampl"))
             Assert.Empty(Search("xyzzy"))
+            Assert.Empty(Search("zine_4"))
             Application.OpenForms.OfType(Of frmSrchResults).Single().Close()
         End Using
         File.Delete(sDB)
