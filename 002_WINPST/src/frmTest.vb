@@ -74,7 +74,7 @@ Public Class frmTest
             myList.SetValue(xName.Substring((xName.Length - 5), 5), myList.GetUpperBound(0))
             ReDim Preserve myList(myList.GetLength(0))
         Next
-        ReDim Preserve myList(myList.GetLength(0) - 1)
+        If myList.GetUpperBound(0) > 0 Then ReDim Preserve myList(myList.GetUpperBound(0) - 1)
 
         Dim SoilMessage As String
         mySoilData.DBPath = sgblSSURGODBPath
