@@ -533,6 +533,9 @@ Public Class frmUpdatePesticides
         Finally
             ' This Finally runs on every return path, including the early Returns inside the inner
             ' Try.
+            If dbConnection IsNot Nothing Then
+                dbConnection.Dispose()
+            End If
             If OleDbConnection1.State = ConnectionState.Open Then
                 OleDbConnection1.Close()
             End If
