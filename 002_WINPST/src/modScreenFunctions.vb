@@ -1081,7 +1081,7 @@ Module modScreenFunctions
 
         Try
             myBindingManagerBase = DataGrid1.BindingContext(DataGrid1.DataSource, DataGrid1.DataMember)
-            Dim iPosition As Long = myBindingManagerBase.Position
+            GetTableCurRowIndex = myBindingManagerBase.Position
 
         Catch ex As Exception
             Dim sMsg As String = ex.Message
@@ -1425,10 +1425,10 @@ Module modScreenFunctions
                 sMainDBLocations = sNewDBLocation.ToString
                 dtMDBLocations = Nothing
             Else
-                ' The new entry is added only when its text does not already occur anywhere in the
+                ' The new entry is added only when it is not already a whole entry of the
                 ' list. This changes the list in memory only; SaveDBMainOptionSettings writes it
                 ' to UserOptions.xml.
-                iPos = sMainDBLocations.ToString.LastIndexOf(sNewDBLocation)
+                iPos = ("," + sMainDBLocations.ToString + ",").LastIndexOf("," + sNewDBLocation + ",")
                 If iPos < 0 Then
                     sMainDBLocations += "," + sNewDBLocation
                     dtMDBLocations = Nothing
@@ -1671,6 +1671,7 @@ Module modScreenFunctions
             Dim ex3 As OleDbException = ex
             Dim sSource As String = "modScreenFunctions+GetDataReaderRow"
             WriteToErrorLogFile(sMsg, ex3, sSource)
+            If conn.State = ConnectionState.Open Then conn.Close()
             MsgBox(ex.Message + ex.StackTrace)
         End Try
 
@@ -1784,6 +1785,7 @@ Module modScreenFunctions
                     Dim ex3 As Exception = ex
                     Dim sSource As String = "modScreenFunctions+testDBMain4Valid"
                     WriteToErrorLogFile(sMsg, ex3, sSource)
+                    Return "Not a WIN-PST 3.1 Main database."
                 End Try
             End If
 
@@ -2364,7 +2366,7 @@ Module modScreenFunctions
                                         sbValues.Append("NULL, ")
                                     Else
                                         dValue = CDbl(dr(sColName))
-                                        sbValues.Append(CStr(dValue) + ", ")
+                                        sbValues.Append(dValue.ToString(System.Globalization.CultureInfo.InvariantCulture) + ", ")
                                     End If
                                 Case "Boolean"
                                     If IsDBNull(dr(sColName)) Then
@@ -2685,7 +2687,7 @@ Module modScreenFunctions
             ' Set before the main-database dates are checked, so the notice counts as found even
             ' when no comparison follows.
             MSFPUFound = True
-            If IsNothing(MSFPDVPestPropDate) Or IsNothing(MSFPDVHumanToxDate) Or IsNothing(MSFPDVFishToxDate) Or IsNothing(MSFPDVEPARegDate) Then
+            If MSFPDVPestPropDate = Date.MinValue Or MSFPDVHumanToxDate = Date.MinValue Or MSFPDVFishToxDate = Date.MinValue Or MSFPDVEPARegDate = Date.MinValue Then
                 sDMsg = "D> modScreenFunctions GetUpdPestWebPageInfo NOTFOUND: MainDB dates"
                 WriteToLogFile(sDMsg, 2)
                 Return ""

@@ -39,7 +39,14 @@ Public Class ToolsTests
         Sqlite(sOld, "INSERT INTO JobSafe (JobName) VALUES ('Bean field'); INSERT INTO JobChems (JobName, AI_NAME) VALUES ('Bean field', 'Demophos');")
         Assert.Equal("OK", TestDBMain4Valid(sOld, True))
         Assert.Equal(2, MSFCntScenariosAfter30)
-        Assert.Equal("OK", Upd30Scenarios(sgblMainDBPath, sPrefix, Get30Scenarios(sOld)))
+        ' A comma as the decimal separator, as regional settings may have it.
+        Dim ciUser As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Assert.Equal("OK", Upd30Scenarios(sgblMainDBPath, sPrefix, Get30Scenarios(sOld)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciUser
+        End Try
         Dim ds As DataSet = Get30Scenarios(sgblMainDBPath)
         Assert.Equal({"Sample scenario", sImported, sPrefix & "Bean field"}, ds.Tables("JobSafeInfo").Rows.Cast(Of DataRow).Select(Function(dr) dr("JobName")))
         Assert.Equal(2, ds.Tables("JobSoilsInfo").Select("JobName = '" & sImported & "'").Length)
