@@ -89,7 +89,7 @@ Private ArrPSPests() As PestStruct
 				End If
 				If (dsRInters Is Nothing) = False Then
 					Try
-						If (dsRPests.Tables(0) Is Nothing) = False Then
+						If (dsRInters.Tables(0) Is Nothing) = False Then
 							nInteractRows = dsRInters.Tables(0).Rows.Count
 							sTemp = "D> putExportInteractionFiles PutInteractionExports " _
 							  & "dsRInters rows count=" & nInteractRows.ToString
@@ -628,8 +628,9 @@ Private ArrPSPests() As PestStruct
                Return ex.ToString
            Finally
                ' This runs after SaveAs, after the header-only return and after a failure, so the
-               ' workbook is closed on every path once created.
+               ' workbook is closed and the engine disposed on every path once created.
                If (myWorkBook Is Nothing) = False Then myWorkBook.Close()
+               If (myExcelApp Is Nothing) = False Then myExcelApp.Dispose()
            End Try
        End Function
 
