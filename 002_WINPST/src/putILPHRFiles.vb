@@ -217,10 +217,11 @@ Public Class putILPHRFiles
             For Each oRowView In oView
                 sProduct = oRowView.Row.Item("ChemProduct").ToString.Trim
                 sName = oRowView.Row.Item("Pesticide").ToString.Trim
-                ' A row counts only if it matches on both product and name. A row that finds no
-                ' pesticide is skipped without moving the soil or pesticide position, so every
-                ' later row shifts to a different slot.
+                ' A pesticide matches only on both product and name. A row that finds no
+                ' pesticide still takes its soil and pesticide position, with blank pesticide
+                ' details, so later rows keep their slots.
                 row = getPestInfo(sProduct, sName)
+                If row Is Nothing Then row = dsRPests.Tables(0).NewRow
                 ' always an exact match on Product
                 If row Is Nothing = False Then
                     Dim sSSPests As New PestStruct
@@ -253,9 +254,9 @@ Public Class putILPHRFiles
                     putLogFunctions.WriteToLogFile("D> putILPHRFiles CreateILPHRFiles SSPests nSoilsCount=" + nCnt.ToString + " nPCnt=" + nPCnt.ToString + " ChemProduct=" + oRowView.Row.Item("ChemProduct").ToString.Trim + " Pesticide=" + oRowView.Row.Item("Pesticide").ToString.Trim, 2)
 
                     ' Interaction rows must come soils first, then pesticides: for each pesticide,
-                    ' one matched row per soil, in Soils.xml order. With 3 soils, rows 0, 1, 2 go
+                    ' one row per soil, in Soils.xml order. With 3 soils, rows 0, 1, 2 go
                     ' to SSPests(0) of soils 0, 1, 2, and row 3 goes to SSPests(1) of soil 0. More
-                    ' matched rows than soils times (nPestRows + 1) runs past SSPests, and the
+                    ' rows than soils times (nPestRows + 1) runs past SSPests, and the
                     ' exception ends the run through the Catch.
                     ArrSSSoils(nCnt).SSPests(nPCnt) = sSSPests
                     nCnt += 1
@@ -869,7 +870,7 @@ Public Class putILPHRFiles
                                         newRow(dcRegNum) = ""
                                     Else
                                         sRegNum = ArrSSSoils(j).SSPests(n).RegNum.ToString.Trim
-                                        If sRegNum.Length = 11 Then
+                                        If sRegNum.Length = 11 AndAlso sRegNum.IndexOf("-"c) < 0 Then
                                             newRow(dcRegNum) = "Reg No: " + sRegNum.Substring(0, 6) + "-" + sRegNum.Substring(6)
                                         Else
                                             newRow(dcRegNum) = "Reg No: " + sRegNum

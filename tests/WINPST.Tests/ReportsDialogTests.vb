@@ -19,7 +19,7 @@ Public Class ReportsDialogTests
             colSoils.Add(New clsSoil With {.COMP_NAME = "Drummer", .MUSYM = sMusym, .SSAID = "IL999", .SLP = "HIGH", .SSRP = "LOW", .SARP = "LOW"})
         Next
         For Each sName As String In {"ATRAZINE", "SIMAZINE"}
-            colAIs.Add(New clsActiveIngredient With {.Name = sName, .PLP = "HIGH", .PSRP = "LOW", .PARP = "LOW", .EATHuman = "HIGH",
+            colAIs.Add(New clsActiveIngredient With {.Name = sName, .RegNum = "099999-0001", .PLP = "HIGH", .PSRP = "LOW", .PARP = "LOW", .EATHuman = "HIGH",
                 .HL = "", .KOC = "", .SOL = "", .APPAREA = "", .APPMETH = "", .APPRATE = ""})
         Next
         colInters.ReBuildInteractionCollection(colSoils, colAIs)
@@ -61,7 +61,7 @@ Public Class ReportsDialogTests
         WriteQueue()
         frmMDI.xxRptOptions.Clear()
         frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "ILPHR", .ShowReport = True})
-        frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "Interactions", .ShowRatings = True})
+        frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "Interactions", .ShowRatings = True, .ShowTheOther = True})
         frmMDI.bExportPesticides = False
         frmMDI.bExportSoils = False
         frmMDI.bExportInteractions = False
@@ -69,6 +69,7 @@ Public Class ReportsDialogTests
         Assert.Equal({"ILPHR"}, colSeen.Where(Function(s) Not s.Contains("|")))
         Assert.Contains(colSeen, Function(s) s.Contains("|ATRAZINE|I (<dry>)|"))
         Assert.Contains(colSeen, Function(s) s.Contains("|SIMAZINE|I (<dry>)|"))
+        Assert.Contains(colSeen, Function(s) s.Contains("|Reg No: 099999-0001|"))
         Assert.Contains("<ReportName>ILPHR</ReportName>", File.ReadAllText(Path.Combine(sDir, "RptOptions.xml")))
     End Sub
 
