@@ -27,9 +27,9 @@ Partial Class frmReports
         Me.chkManagement = New System.Windows.Forms.CheckBox
         Me.chkFish = New System.Windows.Forms.CheckBox
         Me.chkHuman = New System.Windows.Forms.CheckBox
-        Me.chkThis = New System.Windows.Forms.CheckBox
-        Me.chkThat = New System.Windows.Forms.CheckBox
-        Me.chkTheOther = New System.Windows.Forms.CheckBox
+        Me.chkPCCode = New System.Windows.Forms.CheckBox
+        Me.chkCasNo = New System.Windows.Forms.CheckBox
+        Me.chkRegNo = New System.Windows.Forms.CheckBox
         Me.chkUserData = New System.Windows.Forms.CheckBox
         Me.lblTract = New System.Windows.Forms.Label
         Me.txtTract = New System.Windows.Forms.TextBox
@@ -86,9 +86,9 @@ Partial Class frmReports
         Me.grpChoices.Controls.Add(Me.chkManagement)
         Me.grpChoices.Controls.Add(Me.chkFish)
         Me.grpChoices.Controls.Add(Me.chkHuman)
-        Me.grpChoices.Controls.Add(Me.chkThis)
-        Me.grpChoices.Controls.Add(Me.chkThat)
-        Me.grpChoices.Controls.Add(Me.chkTheOther)
+        Me.grpChoices.Controls.Add(Me.chkPCCode)
+        Me.grpChoices.Controls.Add(Me.chkCasNo)
+        Me.grpChoices.Controls.Add(Me.chkRegNo)
         Me.grpChoices.Location = New System.Drawing.Point(192, 16)
         Me.grpChoices.Name = "grpChoices"
         Me.grpChoices.Size = New System.Drawing.Size(256, 132)
@@ -136,29 +136,29 @@ Partial Class frmReports
         Me.chkHuman.TabIndex = 4
         Me.chkHuman.Text = "Human toxicity"
         '
-        'chkThis
+        'chkPCCode
         '
-        Me.chkThis.Location = New System.Drawing.Point(132, 46)
-        Me.chkThis.Name = "chkThis"
-        Me.chkThis.Size = New System.Drawing.Size(112, 24)
-        Me.chkThis.TabIndex = 5
-        Me.chkThis.Text = "PC Code"
+        Me.chkPCCode.Location = New System.Drawing.Point(132, 46)
+        Me.chkPCCode.Name = "chkPCCode"
+        Me.chkPCCode.Size = New System.Drawing.Size(112, 24)
+        Me.chkPCCode.TabIndex = 5
+        Me.chkPCCode.Text = "PC Code"
         '
-        'chkThat
+        'chkCasNo
         '
-        Me.chkThat.Location = New System.Drawing.Point(132, 72)
-        Me.chkThat.Name = "chkThat"
-        Me.chkThat.Size = New System.Drawing.Size(112, 24)
-        Me.chkThat.TabIndex = 6
-        Me.chkThat.Text = "CAS No"
+        Me.chkCasNo.Location = New System.Drawing.Point(132, 72)
+        Me.chkCasNo.Name = "chkCasNo"
+        Me.chkCasNo.Size = New System.Drawing.Size(112, 24)
+        Me.chkCasNo.TabIndex = 6
+        Me.chkCasNo.Text = "CAS No"
         '
-        'chkTheOther
+        'chkRegNo
         '
-        Me.chkTheOther.Location = New System.Drawing.Point(132, 98)
-        Me.chkTheOther.Name = "chkTheOther"
-        Me.chkTheOther.Size = New System.Drawing.Size(112, 24)
-        Me.chkTheOther.TabIndex = 7
-        Me.chkTheOther.Text = "EPA Reg No"
+        Me.chkRegNo.Location = New System.Drawing.Point(132, 98)
+        Me.chkRegNo.Name = "chkRegNo"
+        Me.chkRegNo.Size = New System.Drawing.Size(112, 24)
+        Me.chkRegNo.TabIndex = 7
+        Me.chkRegNo.Text = "EPA Reg No"
         '
         'chkUserData
         '
@@ -334,9 +334,9 @@ Partial Class frmReports
     Friend WithEvents chkManagement As System.Windows.Forms.CheckBox
     Friend WithEvents chkFish As System.Windows.Forms.CheckBox
     Friend WithEvents chkHuman As System.Windows.Forms.CheckBox
-    Friend WithEvents chkThis As System.Windows.Forms.CheckBox
-    Friend WithEvents chkThat As System.Windows.Forms.CheckBox
-    Friend WithEvents chkTheOther As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPCCode As System.Windows.Forms.CheckBox
+    Friend WithEvents chkCasNo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRegNo As System.Windows.Forms.CheckBox
     Friend WithEvents chkUserData As System.Windows.Forms.CheckBox
     Friend WithEvents lblTract As System.Windows.Forms.Label
     Friend WithEvents txtTract As System.Windows.Forms.TextBox

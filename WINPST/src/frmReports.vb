@@ -109,9 +109,9 @@ Public Class frmReports
                 chkManagement.Checked = .ShowManagement
                 chkFish.Checked = .ShowFish
                 chkHuman.Checked = .ShowHuman
-                chkThis.Checked = .ShowThis
-                chkThat.Checked = .ShowThat
-                chkTheOther.Checked = .ShowTheOther
+                chkPCCode.Checked = .ShowThis
+                chkCasNo.Checked = .ShowThat
+                chkRegNo.Checked = .ShowTheOther
             End With
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+lstReports_SelectedIndexChanged")
@@ -137,9 +137,9 @@ Public Class frmReports
             .ShowManagement = chkManagement.Checked
             .ShowFish = chkFish.Checked
             .ShowHuman = chkHuman.Checked
-            .ShowThis = chkThis.Checked
-            .ShowThat = chkThat.Checked
-            .ShowTheOther = chkTheOther.Checked
+            .ShowThis = chkPCCode.Checked
+            .ShowThat = chkCasNo.Checked
+            .ShowTheOther = chkRegNo.Checked
         End With
     End Sub
 

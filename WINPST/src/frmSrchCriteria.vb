@@ -401,7 +401,7 @@ Partial Public Class frmSrchCriteria
         Dim strSelectStr As String = ""
         Dim dDouble As Double
         Dim dDate As Date
-        Dim ts30Sec As TimeSpan
+        Dim ts2Min As TimeSpan
         Dim ts1Min As TimeSpan
 
         Try
@@ -459,11 +459,11 @@ Partial Public Class frmSrchCriteria
                         strSelectStr = strSelectStr & ">='" & _
                         dDate.ToString & "' AND "
 
-                        ' ts30Sec holds two minutes. It is added to the already-lowered value, so
-                        ' the upper bound is one minute after the entered time. For example, 10:00
+                        ' Two minutes are added to the already-lowered value, so the upper bound
+                        ' is one minute after the entered time. For example, 10:00
                         ' gives the range 9:59 to 10:01.
-                        ts30Sec = New TimeSpan(0, 0, 2, 0, 0)
-                        dDate = dDate.Add(ts30Sec)
+                        ts2Min = New TimeSpan(0, 0, 2, 0, 0)
+                        dDate = dDate.Add(ts2Min)
                         strSelectStr = strSelectStr & strCol & _
                         "<='" & dDate.ToString & "'"
                     Catch
