@@ -261,7 +261,7 @@ Public Class WinPstSoil
         Dim nMostwetstart As Long
         Dim sClauseAreaSsaname() As String
         Dim sClauseAreas As String
-        Dim bHorizon_chorizonOrig As String
+        Dim sPrevMukey As String
         Dim sChkkey As String
         Dim sChtextureDescriptor As String
         Dim sLegend_ssaid, sLegend_ssaname, sMapUnit_musym, sMapUnit_mukey As String
@@ -332,7 +332,7 @@ Public Class WinPstSoil
         monthnam(10) = "OCT"
         monthnam(11) = "NOV"
         monthnam(12) = "DEC"
-        bHorizon_chorizonOrig = ""
+        sPrevMukey = ""
         ' Each symbol in aIN becomes one OR term, with single quotes doubled for the Jet literal.
         ' aIN must hold at least one element when passed.
         If aIN Is Nothing Then
@@ -421,8 +421,8 @@ Public Class WinPstSoil
                     ' cnt1 restarts at 1 whenever mukey changes and otherwise counts up, giving
                     ' each component its position within its map unit. Map units A, A, B yield 1,
                     ' 2, 1.
-                    If bHorizon_chorizonOrig <> rstSoiljlist("mukey") Then
-                        bHorizon_chorizonOrig = rstSoiljlist("mukey")
+                    If sPrevMukey <> rstSoiljlist("mukey") Then
+                        sPrevMukey = rstSoiljlist("mukey")
                         cnt1 = 1
                     Else
                         cnt1 = cnt1 + 1
@@ -1554,7 +1554,7 @@ Public Class WinPstSoil
         Dim bResult As Boolean = True
         Dim ilast, iresult As Integer
         Dim sbWherein As New System.Text.StringBuilder
-        Dim sdSSASymboldelected As New System.Collections.Specialized.StringDictionary
+        Dim sdSSASymbolSelected As New System.Collections.Specialized.StringDictionary
         Dim sSAID As String
         Dim sWhereState As String = String.Empty
         Dim sWheresql As String = String.Empty
@@ -1574,7 +1574,7 @@ Public Class WinPstSoil
                     ' present, which ends the method with Nothing.
                     ilast = rSSAInfo("SSANAME").ToString.LastIndexOf(":")
                     If ilast > 0 Then
-                        sdSSASymboldelected.Add(Trim(rSSAInfo("SSANAME").ToString.ToLower.Substring(ilast + 1)), _
+                        sdSSASymbolSelected.Add(Trim(rSSAInfo("SSANAME").ToString.ToLower.Substring(ilast + 1)), _
                                                 Trim(rSSAInfo("SSANAME").ToString.ToLower.Substring(0, ilast)))
                         sSAID = Trim(rSSAInfo("SSANAME").ToString.ToLower.Substring(ilast + 1))
                         If sbWherein.Length = 0 Then
@@ -1594,7 +1594,7 @@ Public Class WinPstSoil
                     For i As Integer = 0 To sPSSA.Length - 1
                         ilast = sPSSA.GetValue(i).ToString.LastIndexOf(":")
                         If ilast > 0 Then
-                            sdSSASymboldelected.Add(Trim(sPSSA.GetValue(i).ToString.ToLower.Substring(ilast + 1)), _
+                            sdSSASymbolSelected.Add(Trim(sPSSA.GetValue(i).ToString.ToLower.Substring(ilast + 1)), _
                                                     Trim(sPSSA.GetValue(i).ToString.ToLower.Substring(0, ilast)))
                             sSAID = Trim(sPSSA.GetValue(i).ToString.ToLower.Substring(ilast + 1))
                             If sbWherein.Length = 0 Then
@@ -1617,7 +1617,7 @@ Public Class WinPstSoil
             ' This runs before SoilLoaded is read below. Areas whose stored data came from a
             ' different source are deleted there, so they count as not loaded and are loaded
             ' again. The result is only logged.
-            bResult = chk4SameDBFile(dtStssaid, sdSSASymboldelected)
+            bResult = chk4SameDBFile(dtStssaid, sdSSASymbolSelected)
             putLogFunctions.WriteToLogFile("D> SSURGO chkForSoilLoaded bResult=" & bResult.ToString, 2)
             ' cnnStssaid is closed first so the explicit Open below does not meet an already open
             ' connection.
@@ -1633,15 +1633,15 @@ Public Class WinPstSoil
             ' match the stored STATE and SSAID.
             For Each rSSAInfo In dsSSAInfo.Tables.Item("SSAInfo").Rows
                 sWhereState = rSSAInfo("STATE").ToString.Trim + rSSAInfo("SSAID").ToString.Trim
-                If sdSSASymboldelected.ContainsKey(sWhereState) Then
-                    sdSSASymboldelected.Remove(sWhereState)
+                If sdSSASymbolSelected.ContainsKey(sWhereState) Then
+                    sdSSASymbolSelected.Remove(sWhereState)
                 End If
             Next
-            If sdSSASymboldelected.Count > 0 Then
-                ReDim aSymbol(sdSSASymboldelected.Count - 1)
+            If sdSSASymbolSelected.Count > 0 Then
+                ReDim aSymbol(sdSSASymbolSelected.Count - 1)
                 iresult = 0
                 Dim SSAObj As System.Collections.DictionaryEntry
-                For Each SSAObj In sdSSASymboldelected
+                For Each SSAObj In sdSSASymbolSelected
                     aSymbol.SetValue(SSAObj.Key.ToString, iresult)
                     iresult = iresult + 1
                 Next
@@ -1874,7 +1874,7 @@ Public Class WinPstSoil
         Dim nListCount As Integer = 0
         Dim nloopCount As Integer = 0
         Dim iloc As Integer
-        Dim sdSSASymboldelected As New System.Collections.Specialized.StringDictionary
+        Dim sdSSASymbolSelected As New System.Collections.Specialized.StringDictionary
         Dim sSAID, sSSA As String
         Dim ncount As Integer
         Try

@@ -314,30 +314,30 @@ Public Class frmBrowse
         Dim dv As DataView
         Dim dt As DataTable
 
-        Dim sq As String = String.Empty 'Sort Query
-        Dim whQ As String = "" 'Where Query
-        Dim sonQ As String = "" 'Sort On Query
+        Dim sColumn As String = String.Empty
+        Dim sRowFilter As String = ""
+        Dim sSort As String = ""
         Try
             ' SelectedItem is Nothing when the combo text was typed rather than picked, and then
             ' the grid is left unchanged.
             If cboFind.SelectedItem Is Nothing Then Exit Sub
 
-            sq = cboFind.SelectedItem.ToString().Trim()
+            sColumn = cboFind.SelectedItem.ToString().Trim()
             ' Fish and human filter and sort on the text copy of CHEM_ID. Bee keeps CHEM_ID, since
             ' no sCHEM_ID is selected for it here.
-            If rdoFish.Checked Or rdoHuman.Checked Then sq = Replace(sq, "CHEM_ID", "sCHEM_ID")
-            sonQ = sq & " ASC"
+            If rdoFish.Checked Or rdoHuman.Checked Then sColumn = Replace(sColumn, "CHEM_ID", "sCHEM_ID")
+            sSort = sColumn & " ASC"
             ' Quotes are doubled so the value stays inside the filter literal. For example,
             ' O'Brien becomes O''Brien.
             Dim sFind As String = EscapeLikeValue(txtContains.Text.ToString().Trim()).Replace("'", "''")
             If rdoBeginsWith.Checked Then
                 grpFilterAI.Text = "Locate records where"
                 ' For example, "ato" gives CHEMICAL LIKE 'ato*'.
-                whQ = sq & " LIKE '" & sFind & "*'"
+                sRowFilter = sColumn & " LIKE '" & sFind & "*'"
             Else
                 grpFilterAI.Text = "Show records where"
                 ' For example, "ato" gives CHEMICAL LIKE '*ato*'.
-                whQ = sq & " LIKE '*" & sFind & "*'"
+                sRowFilter = sColumn & " LIKE '*" & sFind & "*'"
             End If
 
             With DataGridView1
@@ -350,7 +350,7 @@ Public Class frmBrowse
                         dt = dsFish.Tables("Fish")
                         ' The filtered view is sorted ascending on the search column. Empty text
                         ' falls back to the shared view in table order.
-                        dv = New DataView(dt, whQ, sonQ, DataViewRowState.OriginalRows)
+                        dv = New DataView(dt, sRowFilter, sSort, DataViewRowState.OriginalRows)
                         DataGridView1.DataSource = dv
                     Else
                         DataGridView1.DataSource = dvFish
@@ -359,7 +359,7 @@ Public Class frmBrowse
                 ElseIf rdoHuman.Checked Then
                     If txtContains.Text.Length > 0 Then
                         dt = dsHum.Tables("Human")
-                        dv = New DataView(dt, whQ, sonQ, DataViewRowState.OriginalRows)
+                        dv = New DataView(dt, sRowFilter, sSort, DataViewRowState.OriginalRows)
                         DataGridView1.DataSource = dv
                     Else
                         DataGridView1.DataSource = dvHum
@@ -369,10 +369,10 @@ Public Class frmBrowse
                     If txtContains.Text.Length > 0 Then
 
                         dt = dsBeeToxData.Tables("BeeTox")
-                        dv = New DataView(dt, whQ, sonQ, DataViewRowState.CurrentRows)
+                        dv = New DataView(dt, sRowFilter, sSort, DataViewRowState.CurrentRows)
                         DataGridView1.DataSource = dv
                         ' Records the active bee filter. It is cleared when no text is entered.
-                        sFilterBee = whQ
+                        sFilterBee = sRowFilter
                     Else
                         DataGridView1.DataSource = dvBee
                         sFilterBee = ""

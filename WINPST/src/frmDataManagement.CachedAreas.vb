@@ -116,17 +116,17 @@ Partial Public Class frmDataManagement
                     ElseIf nIndex >= 0 Then
 
                         drDatarow = ddMDBDataTable.Rows(nIndex)
-                        Dim dspst As String = WinPstCommon.SafeBSlashPathEndString(Trim(CStr(drDatarow("Path")))) _
+                        Dim sChosenMainDBPath As String = WinPstCommon.SafeBSlashPathEndString(Trim(CStr(drDatarow("Path")))) _
                                                                          & Trim(CStr(drDatarow("File")))
 
                         ' An entry whose combined path starts with "(" is not tested as a file.
                         ' The user is sent to Browse instead.
-                        If dspst.StartsWith("(") Then
+                        If sChosenMainDBPath.StartsWith("(") Then
                             diaResult = WinPstCommon.MDMsgBox("Use the Browse button to locate a Main database", "Main Database Location", MDMsgBoxStyleEnum.Msg, "", "", False)
                         Else
                             Dim sValidMain As String
                             Dim sS() As String
-                            sValidMain = TestDBMain4Valid(dspst, False)
+                            sValidMain = TestDBMain4Valid(sChosenMainDBPath, False)
                             ' Any result other than "OK" is shown as the message text, followed by
                             ' the folder and file name.
                             If sValidMain <> "OK" Then
@@ -134,17 +134,17 @@ Partial Public Class frmDataManagement
                                     ReDim sS(4)
                                     sS(0) = sValidMain
                                     sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
-                                    sS(2) = Path.GetDirectoryName(dspst)
+                                    sS(2) = Path.GetDirectoryName(sChosenMainDBPath)
                                     sS(3) = vbCrLf & "File: " & vbCrLf
-                                    sS(4) = Path.GetFileName(dspst)
+                                    sS(4) = Path.GetFileName(sChosenMainDBPath)
                                     diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "WinPst Main Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
                                 Else
                                     ReDim sS(4)
                                     sS(0) = sValidMain
                                     sS(1) = vbCrLf & vbCrLf & "Location: " & vbCrLf
-                                    sS(2) = Path.GetDirectoryName(dspst)
+                                    sS(2) = Path.GetDirectoryName(sChosenMainDBPath)
                                     sS(3) = vbCrLf & "File: " & vbCrLf
-                                    sS(4) = Path.GetFileName(dspst)
+                                    sS(4) = Path.GetFileName(sChosenMainDBPath)
                                     diaResult = WinPstCommon.MDMsgBox(Join(sS, ""), "WinPst Main Database Error", MDMsgBoxStyleEnum.Msg, "Databases\Main_Database.htm", "", False)
                                 End If
 
@@ -154,8 +154,8 @@ Partial Public Class frmDataManagement
                             Else
                                 ' Data is reloaded only when the path actually changes.
                                 ' Reselecting the same entry does no reload.
-                                If Not (sLoadMainDBPath = dspst) Then
-                                    sLoadMainDBPath = dspst
+                                If Not (sLoadMainDBPath = sChosenMainDBPath) Then
+                                    sLoadMainDBPath = sChosenMainDBPath
                                     loadMainInfo(sLoadMainDBPath.ToString, False)
                                     btnChangeMainMDB.Enabled = True
                                 End If

@@ -349,10 +349,10 @@ Partial Public Class frmDataManagement
     ''' </summary>
     Private Sub getSoilLoadedCount(ByVal sDBFileinfo As String, ByRef sObj As WinPstSoil)
 
-        Dim sVar, sssaId, sareasymbol As String
+        Dim sState, sssaId, sareasymbol As String
         Dim blnSurveyArea As Boolean
         Dim dbCmd As New OleDbCommand
-        Dim saDC As DataTable
+        Dim dtSACatalog As DataTable
         Dim CNTLoaded As Integer = 0
         Dim sConnection As String
         Dim i As Integer
@@ -376,30 +376,30 @@ Partial Public Class frmDataManagement
                     & ";Jet OLEDB:Don't Copy Locale on Compact=False" _
                     & ";Jet OLEDB:Compact Without Replica Repair=False" _
                     & ";Jet OLEDB:SFP=False"
-        Dim sSSURGODBPath, sdbfsa, dbstate, dbVersion, dbVersionEst, dbSource, dbSourceDate, dbFilesize, dbSourcePath, dbFltrDt As String
+        Dim sSSURGODBPath, sFileDate, sFileSize, dbVersion, dbVersionEst, dbSource, dbSourceDate, dbFilesize, dbSourcePath, sFileName As String
         Dim sausecatalog, sausecatalogversion, sausecatalogversionestablished As String
         Dim strSplit As String()
         Dim dbReader As OleDbDataReader = Nothing
         Dim dbRow As DataRow
 
         Try
-            dbFltrDt = String.Empty
-            dbstate = String.Empty
-            sdbfsa = String.Empty
+            sFileName = String.Empty
+            sFileSize = String.Empty
+            sFileDate = String.Empty
             sSSURGODBPath = String.Empty
             If sDBFileinfo <> String.Empty Then
                 strSplit = sDBFileinfo.Split("~"c)
                 ' Only exactly four parts are used. Otherwise all four stay empty, and without a
                 ' catalog a row matches only if its source fields are empty too.
                 If UBound(strSplit) = 3 Then
-                    dbFltrDt = strSplit(0).ToString()
-                    dbstate = strSplit(1).ToString()
-                    sdbfsa = strSplit(2).ToString()
+                    sFileName = strSplit(0).ToString()
+                    sFileSize = strSplit(1).ToString()
+                    sFileDate = strSplit(2).ToString()
                     sSSURGODBPath = strSplit(3).ToString()
                 End If
             End If
 
-            saDC = sObj.getSACatalog()
+            dtSACatalog = sObj.getSACatalog()
 
             If bDBMainChanged = True Then
                 ' OleDbConnection rejects a new ConnectionString while open, so it is closed
@@ -420,10 +420,10 @@ Partial Public Class frmDataManagement
 
             dbReader = dbCmd.ExecuteReader()
             While dbReader.Read()
-                sVar = SafeNullString(dbReader.GetValue(0))
+                sState = SafeNullString(dbReader.GetValue(0))
                 sssaId = SafeNullString(dbReader.GetValue(1))
                 ' The area symbol is state followed by ssaid, matched against list column 6.
-                sareasymbol = sVar & sssaId
+                sareasymbol = sState & sssaId
                 blnSurveyArea = False
                 sausecatalog = SafeNullString(dbReader.GetValue(2))
                 dbVersion = SafeNullString(dbReader.GetValue(3))
@@ -432,17 +432,17 @@ Partial Public Class frmDataManagement
                 dbSourceDate = SafeNullString(dbReader.GetValue(6))
                 dbFilesize = SafeNullString(dbReader.GetValue(7))
                 dbSourcePath = SafeNullString(dbReader.GetValue(8))
-                If saDC Is Nothing Then
+                If dtSACatalog Is Nothing Then
                     ' Without a catalog, a row counts as loaded when file-info parts 0, 1 and 2
                     ' equal sourcename, sourcesize and sourcedate.
-                    If sdbfsa = dbSourceDate And dbFltrDt = dbSource And dbstate = dbFilesize Then
+                    If sFileDate = dbSourceDate And sFileName = dbSource And sFileSize = dbFilesize Then
                         blnSurveyArea = True
                     End If
                 Else
 
                     ' Only the first catalog row with the same symbol (case-insensitive) decides.
                     ' It matches only when sausecatalog is "Y" and both version fields agree.
-                    For Each dbRow In saDC.Rows
+                    For Each dbRow In dtSACatalog.Rows
                         If dbRow("areasymbol").ToString.ToLower = sareasymbol.ToString.ToLower Then
                             If sausecatalog.ToString = "Y" Then
                                 sausecatalogversion = Trim(dbRow("saversion").ToString())
@@ -544,14 +544,14 @@ Partial Public Class frmDataManagement
             End If
 
             lvSurveyAreas.Items.Clear()
-            Dim saDC As New WinPstSoil()
+            Dim objSoil As New WinPstSoil()
             ' In SSURGO mode the list is filled only when the soil file exists; in default mode
             ' the query runs on OleDbConnection1 instead.
             If bLoadUseSSURGODB = False OrElse File.Exists(sLoadSSURGODBPath.ToString()) = True Then
-                saDC.DBPath = sLoadSSURGODBPath.ToString()
+                objSoil.DBPath = sLoadSSURGODBPath.ToString()
 
                 If bLoadUseSSURGODB = True Then
-                    dbTable = saDC.getSurveyAreas()
+                    dbTable = objSoil.getSurveyAreas()
                 Else
                     ' Builds "name: STATESSAID", so the text after the last colon is the area
                     ' symbol.
@@ -584,7 +584,7 @@ Partial Public Class frmDataManagement
                 ' Only SSURGO mode fills columns 2-5, so in default mode no item is flagged loaded
                 ' and none gets checked.
                 If bLoadUseSSURGODB = True Then
-                    getSoilLoadedCount(DBFileinfo, saDC)
+                    getSoilLoadedCount(DBFileinfo, objSoil)
                 End If
 
                 AddDataManagementTableStyle(Me.lvSurveyAreas)

@@ -6,8 +6,8 @@ Partial Public Class frmQUE
 #Region "Filling the tabs"
 
     Private dtTexture As DataTable
-    Private dtDirtyAIs As New ArrayList
-    Private dtDirtyProducts As New ArrayList
+    Private colDirtyAIRows As New ArrayList
+    Private colDirtyProductRows As New ArrayList
     ' The scenario row last clicked (grdSavedJobs_MouseUp): once its table is refilled, Mono's
     ' DataGrid keeps CurrentRowIndex at 0 whatever row is clicked.
     Private iScenarioRow As Integer
@@ -232,7 +232,7 @@ Partial Public Class frmQUE
     Private Sub dtManagement_ColumnChanged(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs)
         Select Case e.Column.ColumnName.ToUpper
             Case "APP_AREA", "APP_METH", "APP_RATE"
-                Dim colDirty As ArrayList = IIf(sender Is dtAI, dtDirtyAIs, dtDirtyProducts)
+                Dim colDirty As ArrayList = IIf(sender Is dtAI, colDirtyAIRows, colDirtyProductRows)
                 If Not colDirty.Contains(e.Row) Then colDirty.Add(e.Row)
                 DirtyAIFlag = True
         End Select
@@ -248,7 +248,7 @@ Partial Public Class frmQUE
         Try
             If OleDbConnection3.State = ConnectionState.Closed Then OleDbConnection3.Open()
             cmdAIupdate.Connection = OleDbConnection3
-            For Each dr In dtDirtyAIs
+            For Each dr In colDirtyAIRows
                 cmdAIupdate.CommandText = "UPDATE AIS SET APP_AREA = ?, APP_METH = ?, APP_RATE = ? WHERE PC_CODE = ?"
                 cmdAIupdate.Parameters.Clear()
                 cmdAIupdate.Parameters.AddWithValue("APP_AREA", dr("APP_AREA"))
@@ -257,7 +257,7 @@ Partial Public Class frmQUE
                 cmdAIupdate.Parameters.AddWithValue("PC_CODE", dr("PCCode"))
                 cmdAIupdate.ExecuteNonQuery()
             Next
-            For Each dr In dtDirtyProducts
+            For Each dr In colDirtyProductRows
                 cmdAIupdate.CommandText = "UPDATE PRODUCTS SET APP_AREA = ?, APP_METH = ? WHERE REG_NO = ?"
                 cmdAIupdate.Parameters.Clear()
                 cmdAIupdate.Parameters.AddWithValue("APP_AREA", dr("App_Area"))
@@ -271,8 +271,8 @@ Partial Public Class frmQUE
                 cmdAIupdate.Parameters.AddWithValue("PC_CODE", dr("PC_Code"))
                 cmdAIupdate.ExecuteNonQuery()
             Next
-            dtDirtyAIs.Clear()
-            dtDirtyProducts.Clear()
+            colDirtyAIRows.Clear()
+            colDirtyProductRows.Clear()
             DirtyAIFlag = False
         Catch ex As Exception
             WriteToErrorLogFile(ex.Message, ex, Me.ToString & "+UpdateDatabase")

@@ -16,8 +16,8 @@ Public Class putExportInteractionFiles
 ' 3) Interactions.xml 
 ' the output is 1 excel spreadsheet and a tab delimited text file of the records. 
 ' returns "OK" if no errors else the error text
-Private Const nThree As Integer = 3
-Private Const nFour As Integer = 4
+Private Const SoilsPerPage As Integer = 3
+Private Const PesticidesPerPage As Integer = 4
 Private dsRSoils As DataSet
 Private dsRPests As DataSet
 Private dsRInters As DataSet

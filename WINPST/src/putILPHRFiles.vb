@@ -15,11 +15,11 @@ Imports System.Math
 Public Class putILPHRFiles
 
     ''' <summary>
-    ''' nThree is the number of soils across a page and nFour the number of pesticide rows down a
-    ''' page. Both writers pad their counts up to multiples of these.
+    ''' The number of soils across a page and of pesticide rows down a page. Both writers pad
+    ''' their counts up to multiples of these.
     ''' </summary>
-    Const nThree As Integer = 3
-    Const nFour As Integer = 4
+    Const SoilsPerPage As Integer = 3
+    Const PesticidesPerPage As Integer = 4
 
     Private dsROptions As DataSet
     Private dsRSoils As DataSet
@@ -430,10 +430,10 @@ Public Class putILPHRFiles
             ' Pads the soil count to whole pages of three. When the count divides evenly, nRowTot
             ' is left one short (count - 1), and the rounding below relies on that. Examples: 6
             ' soils give 5, and 7 soils give 9.
-            If CInt(nRowMax + 1) Mod CInt(nThree) = 0 Then
+            If CInt(nRowMax + 1) Mod SoilsPerPage = 0 Then
                 nRowTot = nRowMax
             Else
-                nRowTot = nRowMax + 1 + (CInt(nThree) - CInt(nRowMax + 1) Mod CInt(nThree))
+                nRowTot = nRowMax + 1 + (SoilsPerPage - CInt(nRowMax + 1) Mod SoilsPerPage)
             End If
 
             ' find number of soil pests
@@ -442,17 +442,17 @@ Public Class putILPHRFiles
             ' Same padding for pesticides in groups of four: 4 pesticides leave nSPMax at 3, and 5
             ' pesticides raise it to 8. nSPMax is read from soil 0 because i is still zero; every
             ' soil was built with the same array size.
-            If CInt(nSPMax + 1) Mod CInt(nFour) = 0 Then
+            If CInt(nSPMax + 1) Mod PesticidesPerPage = 0 Then
                 nSPMax = nSPMax
             Else
-                nSPMax = nSPMax + 1 + (CInt(nFour) - CInt(nSPMax + 1) Mod CInt(nFour))
+                nSPMax = nSPMax + 1 + (PesticidesPerPage - CInt(nSPMax + 1) Mod PesticidesPerPage)
             End If
 
             ' CInt rounds to nearest, so the count - 1 cases still come out right: 3/4 gives 1
             ' page and 5/3 gives 2 groups. Integer division would lose a page whenever the count
             ' divides evenly.
-            Dim npgTot As Integer = CInt(nSPMax / nFour)
-            Dim npgSoils As Integer = CInt(nRowTot / nThree)
+            Dim npgTot As Integer = CInt(nSPMax / PesticidesPerPage)
+            Dim npgSoils As Integer = CInt(nRowTot / SoilsPerPage)
             Dim n As Integer = 1
             Dim nCnt As Integer = 0
             ' define the size of array in pages
@@ -462,7 +462,7 @@ Public Class putILPHRFiles
                 ' and 5 pesticides give 3 groups of 2 pages each, Page001 to Page006.
                 For k As Integer = 1 To npgTot
                     ' loop for number of cols per page
-                    For i = nCnt To nCnt + nThree - 1
+                    For i = nCnt To nCnt + SoilsPerPage - 1
                         ' Is this the start of a page?
                         If m = 1 Then
                             ' m runs 1 to 3 in step with i, so a row is started on the first
@@ -575,7 +575,7 @@ Public Class putILPHRFiles
                     Next i
                 Next k
                 n += 1
-                nCnt = nCnt + CInt(nThree)
+                nCnt = nCnt + SoilsPerPage
                 ' Stops after npgSoils groups. The loop body runs at least once, which the soils
                 ' check above makes valid.
                 If n > npgSoils Then
@@ -760,10 +760,10 @@ Public Class putILPHRFiles
             nRowMax = UBound(ArrSSSoils) - 1
             ' Same soil padding and group count as createILPHRXML1, so both files use the same
             ' page names.
-            If CInt(nRowMax + 1) Mod CInt(nThree) = 0 Then
+            If CInt(nRowMax + 1) Mod SoilsPerPage = 0 Then
                 nRowTot = nRowMax
             Else
-                nRowTot = nRowMax + 1 + (CInt(nThree) - CInt(nRowMax + 1) Mod CInt(nThree))
+                nRowTot = nRowMax + 1 + (SoilsPerPage - CInt(nRowMax + 1) Mod SoilsPerPage)
             End If
 
             ' find number of soil pests
@@ -773,12 +773,12 @@ Public Class putILPHRFiles
             ' last real index and marks where padding starts. Every slot from 0 to nSPMax must be
             ' filled for every soil, since the ToString calls below throw on Nothing fields and
             ' end the run through the Catch.
-            If CInt(nSPMax + 1) Mod CInt(nFour) = 0 Then
+            If CInt(nSPMax + 1) Mod PesticidesPerPage = 0 Then
                 nSPTot = nSPMax + 1
             Else
-                nSPTot = nSPMax + 1 + (CInt(nFour) - CInt(nSPMax + 1) Mod CInt(nFour))
+                nSPTot = nSPMax + 1 + (PesticidesPerPage - CInt(nSPMax + 1) Mod PesticidesPerPage)
             End If
-            Dim npgSoils As Integer = CInt(nRowTot / CInt(nThree))
+            Dim npgSoils As Integer = CInt(nRowTot / SoilsPerPage)
             Dim ncol As Integer = 1
             Dim nCnt As Integer = 0
             Dim nPestCnt As Integer = 1
@@ -790,14 +790,14 @@ Public Class putILPHRFiles
                     ' Every fourth pesticide starts a new page and restarts ReportDetSeq at 1.
                     ' Page numbers carry on from the previous group.
                     If n > 0 Then
-                        If n Mod CInt(nFour) = 0 Then
+                        If n Mod PesticidesPerPage = 0 Then
                             pgSRecno = pgSRecno + 1
                             nPestCnt = 1
                         End If
                     End If
                     ' j walks the three soils of the current group. nSection cycles 1 to 3 in
                     ' step, starting a row on 1 and adding it on 3.
-                    For j = nCnt To nCnt + (nThree - 1)
+                    For j = nCnt To nCnt + (SoilsPerPage - 1)
                         ' 01 - SI / PCT RE / Cas
                         If nSection = 1 Then
                             newRow = dtDetail.NewRow
@@ -1094,7 +1094,7 @@ Public Class putILPHRFiles
                 ' After all pesticides for a group, the next group starts on a fresh page number
                 ' with ReportDetSeq back at 1.
                 ncol = ncol + 1
-                nCnt = nCnt + nThree
+                nCnt = nCnt + SoilsPerPage
                 pgSRecno = pgSRecno + 1
                 nPestCnt = 1
                 If ncol > npgSoils Then
