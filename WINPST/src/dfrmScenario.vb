@@ -188,7 +188,7 @@ Public Class dfrmScenario
 
 
     Public Sub UpdateDataSet()
-        Dim objdsSavedJobChanged As New DsSavedJob()
+        Dim objdsSavedJobChanged As DsSavedJob
         Me.BindingContext(Me.objdsSavedJob, "JobSafe").EndCurrentEdit()
 
         ' Nothing comes back when no row changed, and then the database is not touched.

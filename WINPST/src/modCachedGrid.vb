@@ -49,18 +49,15 @@ Module modCachedGrid
             grdSelect.SetColHidden(0, 1, True)  'Hide_First_Column : check and uncheck hide of First column
             grdSelect.AllowResizeToFit = False
 
-            Dim ssgd As GridBoundColumn
             ' Now add the Columns
 
             '-- Index column
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             ' MappingName is set by index, so it relies on the column just added being at that
             ' position.
             grdSelect.GridBoundColumns(0).MappingName = "SoilLoadedDBID"
 
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             grdSelect.GridBoundColumns(1).MappingName = "Selected"
             grdSelect.GridBoundColumns(1).HeaderText = " "
             grdSelect.GridBoundColumns(1).StyleInfo.CellType = "CheckBox"
@@ -72,23 +69,19 @@ Module modCachedGrid
             grdSelect.GridBoundColumns(1).StyleInfo.CheckBoxOptions.CheckedValue = "1"
             grdSelect.GridBoundColumns(1).StyleInfo.CheckBoxOptions.UncheckedValue = "0"
 
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             grdSelect.GridBoundColumns(2).HeaderText = "Area"
             grdSelect.GridBoundColumns(2).MappingName = "Area"
 
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             grdSelect.GridBoundColumns(3).HeaderText = "File name"
             grdSelect.GridBoundColumns(3).MappingName = "SourceName"
 
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             grdSelect.GridBoundColumns(4).HeaderText = "Location"
             grdSelect.GridBoundColumns(4).MappingName = "SourcePath"
 
-            ssgd = New GridBoundColumn
-            grdSelect.GridBoundColumns.Add(ssgd)
+            grdSelect.GridBoundColumns.Add(New GridBoundColumn)
             grdSelect.GridBoundColumns(5).HeaderText = "Add Date"
             grdSelect.GridBoundColumns(5).MappingName = "AddDate"
 
