@@ -38,8 +38,6 @@ Partial Public Class frmQUE
             ' Rows loaded by ReadXml stay in the Added state. That is why HasChanges below is true
             ' only when the file held at least one row.
             dsOut.ReadXml(xmlr, XmlReadMode.Auto)
-            xmlr.Close()
-            fs.Close()
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, "frmQUE+AddSavedSoils")
         Finally
