@@ -151,6 +151,8 @@ Public Class clsRptOptionCollection
                     .ShowThis = CBool(obRow("ShowThis"))
 
                     .ShowUserData = CStr(obRow("ShowUserData"))
+                    .ReportXPos = CShort(obRow("ReportXPos"))
+                    .ReportYPos = CShort(obRow("ReportYPos"))
 
                     .Tract = CStr(obRow("Tract"))
 

@@ -76,7 +76,7 @@ Public Class ReportsDialogTests
     <Fact>
     Public Sub CancelLeavesTheChoicesOfTheLastOK()
         frmMDI.xxRptOptions.Clear()
-        frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "Pesticides"})
+        frmMDI.xxRptOptions.Add(New clsRptOption With {.ReportName = "Pesticides", .ReportXPos = 2})
         frmMDI.xxRptOptions.CreateXMLFile()
         Using frm As frmReports = frmReports.GetInstance()
             frm.mnNotify = New MNMsgNotify
@@ -90,6 +90,7 @@ Public Class ReportsDialogTests
         Using frm As frmReports = frmReports.GetInstance()
             frm.Show()
             Assert.False(frm.chkRatings.Checked)
+            Assert.Equal(2S, frmMDI.xxRptOptions.Cast(Of clsRptOption).Single(Function(o) o.ReportName = "Pesticides").ReportXPos)
         End Using
     End Sub
 
