@@ -230,10 +230,10 @@ Partial Public Class frmQUE
         Dim strSQL As String = String.Empty
         Dim CleanedContainsTxt As String = CleanSearchString(txtSoilsContains.Text)
 
-        ' The percent clause starts with " AND " and goes straight after SoilFilter. Example:
-        ' sPCTCOMPSearch "20" gives " AND PCT_COMP > 20".
+        ' The percent clause goes straight after SoilFilter, so it starts with " AND " when
+        ' SoilFilter is set. Example: sPCTCOMPSearch "20" gives " AND PCT_COMP > 20".
         If Not sPCTCOMPSearch = String.Empty Then
-            SoilPCTFilter = " AND PCT_COMP > " & sPCTCOMPSearch
+            SoilPCTFilter = If(SoilFilter = "", "", " AND ") & "PCT_COMP > " & sPCTCOMPSearch
         Else
             SoilPCTFilter = ""
         End If
@@ -250,9 +250,9 @@ Partial Public Class frmQUE
                         strSQL = cboFindSoils.Text & " LIKE '%" & CleanedContainsTxt & "%'"
                     End If
             End Select
-            ' The AND prefix depends only on SoilFilter, because the final filter is built as
-            ' SoilFilter, then the percent clause, then this search clause.
-            If ((Not Trim(strSQL) = "") And (Not SoilFilter = "")) Then
+            ' The AND prefix depends on SoilFilter and the percent clause, because the final filter
+            ' is built as SoilFilter, then the percent clause, then this search clause.
+            If ((Not Trim(strSQL) = "") And (Not SoilFilter & SoilPCTFilter = "")) Then
                 strSQL = " AND " & strSQL
             End If
             SoilSearch = strSQL

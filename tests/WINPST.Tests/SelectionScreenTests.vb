@@ -162,6 +162,15 @@ Public Class SelectionScreenTests
         Assert.Equal(0, frm.grdQUESoil.VisibleRowCount)
         frm.txtSoilsContains.Text = ""
         Assert.Equal(7, frm.grdQUESoil.VisibleRowCount)
+        ' With no survey area chosen, the percent cutoff and the search still filter.
+        frm.txtExcludePCT_COMP.Text = "20"
+        frm.cboChgSurveyArea.SelectedIndex = -1
+        frm.txtSoilsContains.Text = "ridge"
+        Assert.Equal(1, frm.grdQUESoil.VisibleRowCount)
+        frm.txtSoilsContains.Text = ""
+        Assert.Equal(5, frm.grdQUESoil.VisibleRowCount)
+        frm.txtExcludePCT_COMP.Text = ""
+        frm.cboChgSurveyArea.SelectedIndex = 0
     End Sub
 End Class
 
