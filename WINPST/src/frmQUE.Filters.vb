@@ -358,6 +358,7 @@ Partial Public Class frmQUE
             ' carries the PCT_COMP clause.
             sPCTCOMPSearch = iPCT.ToString
             FilterSoilsGrid()
+            txtExcludePCT_COMP.Focus()
         Catch ex As Exception
             putLogFunctions.WriteToErrorLogFile(ex.Message, ex, Me.ToString() & "+txtExcludePCT_COMP_TextChanged")
         End Try
