@@ -123,9 +123,10 @@ Partial Public Class frmQUE
                             End If
                     End Select
                     ' The AND is added only when both parts are non-empty, because AIFilter and
-                    ' AISearch are joined directly.
+                    ' AISearch are joined directly. Its parenthesis is closed after the alternate
+                    ' names.
                     If ((Not Trim(strSQL) = "") And (Not AIFilter = "")) Then
-                        strSQL = " AND " & strSQL
+                        strSQL = " AND (" & strSQL
                     End If
                     putLogFunctions.WriteToLogFile("D> frmQUE FilterAIsGrid strSQL: " & strSQL.ToString, 2)
 
@@ -145,9 +146,8 @@ Partial Public Class frmQUE
                                 ' code yields one OR clause only when its alternate-name rows are
                                 ' adjacent.
                                 If Not (dr.Item("PC_CODE").ToString = sSavedPC_Code) Then
-                                    ' Each match is appended with OR. AND binds tighter than OR in
-                                    ' a DataView expression, so each PCCODE clause is an
-                                    ' alternative to the whole of AIFilter plus the typed match.
+                                    ' Each match is appended with OR, inside the parenthesis when
+                                    ' AIFilter is set, so it widens the typed match only.
                                     strSQL = strSQL & " or " & "PCCODE = '" & dr.Item("PC_CODE").ToString & "'"
                                     sSavedPC_Code = dr.Item("PC_CODE").ToString
                                 End If
@@ -156,6 +156,7 @@ Partial Public Class frmQUE
                             bToManyRecs = True
                         End If
                     End If
+                    If strSQL.StartsWith(" AND (") Then strSQL = strSQL & ")"
                     putLogFunctions.WriteToLogFile("D> frmQUE FilterAIsGrid bToManyRecs: " & bToManyRecs.ToString & "; strSQL: " & strSQL.ToString, 2)
                     If Not bToManyRecs Then
                         ' AISearch keeps the last applied clause. strSQL is cleared in Finally.
