@@ -425,7 +425,7 @@ Partial Public Class frmSrchCriteria
                     ' Name FROM Products WHERE Name LIKE '%50[%]%'.
                     strSelectStr = strSelectStr & " LIKE '%" & CleanSearchString(Me.txtSearchValue.Text.ToString) & "%'"
 
-                Case "WHOLE NUMBER"
+                Case "WHOLE NUMBER", "DBTYPE_I2", "DBTYPE_I4", "DBTYPE_UI1"
 
 
                     Try
@@ -435,7 +435,7 @@ Partial Public Class frmSrchCriteria
                     End Try
 
 
-                Case "REAL NUMBER"
+                Case "REAL NUMBER", "DBTYPE_R4", "DBTYPE_R8", "DBTYPE_CY", "DBTYPE_NUMERIC"
 
                     Try
                         dDouble = Convert.ToDouble(Me.txtSearchValue.Text)
@@ -449,7 +449,7 @@ Partial Public Class frmSrchCriteria
                         strSelectStr = ""
                     End Try
 
-                Case "DATE/TIME"
+                Case "DATE/TIME", "DBTYPE_DATE"
 
                     Try
                         dDate = Convert.ToDateTime(Me.txtSearchValue.Text)
